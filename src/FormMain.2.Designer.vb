@@ -1,0 +1,62 @@
+Partial Class FormMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RectangleWhiteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextBoxUniqueID As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonFastControl As System.Windows.Forms.Button
+    Friend WithEvents RectangleWoodMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WhiteVeryLargeMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WoodVeryLargeMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RedTabMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WhiteTabMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents YellowTabMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PictureBoxBkGrnd6 As System.Windows.Forms.PictureBox
+    Friend WithEvents MenuCustomImg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RadioButtonOctaveDown As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonOctaveUp As System.Windows.Forms.RadioButton
+    Friend WithEvents ButtonInfos As System.Windows.Forms.Button
+    Friend WithEvents RTBox As System.Windows.Forms.RichTextBox
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents NumericPedal As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents NumericPositive As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents NumericChoir As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents NumericGreat As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents NumericSwell As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents menuManualsLocation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgressBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents NumericSwellBox As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents LabelMediumReleaseFolder As System.Windows.Forms.Label
+    Friend WithEvents NumericPipesLayout As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LabelPipesLayout As System.Windows.Forms.Label
+    Friend WithEvents LabelSboxInfo As System.Windows.Forms.Label
+    Friend WithEvents ButtonDebug As System.Windows.Forms.Button
+    Friend WithEvents TextBoxNbTotalStops As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents MenuResetAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MenuOpenStAnneMoseleyTemplate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents NumericScreenH As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericScreenw As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxLockScreenSize As System.Windows.Forms.CheckBox
+    Friend WithEvents MenuHelp As System.Windows.Forms.ToolStripMenuItem
+
+End Class
