@@ -7,7 +7,7 @@ Partial Public Class FormMain
     ''' PATTERN. Ranks, stops and couplers are read only when the required pattern is the one
     ''' loaded.
     ''' </summary>
-    Public Sub Load_CustomOrgan_Setting(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub Load_CustomOrgan_Setting(ByVal sender As Object, ByVal e As System.EventArgs) Handles Menu_Load_Custom_Organ_Setting.Click
 
         Dim i, j, k, p, m As Object
         Dim default_value As Object
@@ -584,6 +584,38 @@ Partial Public Class FormMain
         keyname = "c30"
         If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
             CheckBoxCoupler30.Checked = True
+        End If
+        keyname = "c31"
+        If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
+            CheckBoxCoupler31.Checked = True
+        End If
+        keyname = "c32"
+        If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
+            CheckBoxCoupler32.Checked = True
+        End If
+        keyname = "c33"
+        If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
+            CheckBoxCoupler33.Checked = True
+        End If
+        keyname = "c34"
+        If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
+            CheckBoxCoupler34.Checked = True
+        End If
+        keyname = "c35"
+        If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
+            CheckBoxCoupler35.Checked = True
+        End If
+        keyname = "c36"
+        If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
+            CheckBoxCoupler36.Checked = True
+        End If
+        keyname = "c37"
+        If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
+            CheckBoxCoupler37.Checked = True
+        End If
+        keyname = "c38"
+        If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
+            CheckBoxCoupler38.Checked = True
         End If
 
         ' Manual 1 is the one tied to NumericGreat, which matches selecting RadioButtonGreat.

@@ -9,7 +9,7 @@ Partial Public Class FormMain
     '-------------------------------------------------------------------------------
 
     ' 2014.02.08
-    Private Sub PanelConsole_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub PanelConsole_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PanelConsole.Paint
         ' Every repaint copies the stored manual state back into the controls. A change made in
         ' one of these boxes but not yet saved into manual(...) is overwritten on the next paint.
         ' Setting Checked to a different value raises CheckedChanged, so a handler for that event
@@ -33,7 +33,7 @@ Partial Public Class FormMain
     ' Main_PanelConsole_Rank_paint
     ' 2014.09.27
     ' visualizza in arancio i registri attivi, e in verde quelli non attivati
-    Private Sub PanelRank_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub PanelRank_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PanelRank.Paint
         ' Box cbN shows stopRank index N-1 of the active manual, so cb01 reads index 0 and cb90
         ' reads index 89. The active manual's row must hold at least 90 entries or this throws. A
         ' further box needs its own line here, since there is no loop.
@@ -131,7 +131,7 @@ Partial Public Class FormMain
     '-------------------------------------------------------------------------------
     ' MANAGE SAMPLES PANEL
     '------------------------------------------------------------------------------
-    Private Sub PanelSamples_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub PanelSamples_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PanelSamples.Paint
         ' Paint may run many times, so this method only reads state and writes controls. It
         ' changes nothing in Rank or stopRank.
         Dim tremulantModel As Integer

@@ -16,7 +16,7 @@ Partial Public Class FormMain
 
 #Region "Menu Onglet PANEL (ainsi que PanelParamStop)"
 
-    Private Sub PanelParamStop_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PanelParamStop_Paint(sender As Object, e As PaintEventArgs) Handles PanelParamStop.Paint
 
         ' PanelParamStop Sub
 
@@ -64,7 +64,7 @@ Partial Public Class FormMain
 
         ' transposition value .
         Dim i As Integer = stopRank(CInt(activeManual), CInt(activeRank)).transpo
-        ' Values are in cents: 1200 is one octave, so 400, 700 and 1100 are 4, 7 and 11 semitones.
+        ' Values are in cents: 1200 is one octave, so 400, 700 and 1000 are 4, 7 and 10 semitones.
         Select Case i
             Case 0
                 RadioButtonTranspo0.Checked = True
@@ -72,7 +72,7 @@ Partial Public Class FormMain
                 RadioButtonTranspo3.Checked = True
             Case 700
                 RadioButtonTranspo5.Checked = True
-            Case 1100
+            Case 1000
                 RadioButtonTranspo7.Checked = True
             Case 1200 '  1 octave UP
                 RadioButtonOctaveUp.Checked = True
@@ -108,7 +108,7 @@ Partial Public Class FormMain
 
     End Sub
 
-    Private Sub PanelCouplers_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PanelCouplers_Paint(sender As Object, e As PaintEventArgs) Handles PanelCouplers.Paint
 
         ' Coupler boxes 22 to 24 follow the solo option and are re-evaluated on every paint.
         CheckBoxCoupler22.Enabled = CheckBox_Add_Solo.Checked
@@ -127,7 +127,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub TextBoxPatternName_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBoxPatternName_TextChanged(sender As Object, e As EventArgs) Handles TextBoxPatternName.TextChanged
         TextBoxPatternName.Text = PatternName
     End Sub
 
@@ -143,6 +143,7 @@ Partial Public Class FormMain
 
     Private Sub StopsButtons_MouseDown(sender As Object, e As MouseEventArgs) Handles CB01.MouseDown, CB02.MouseDown, _
                                        CB03.MouseDown, CB04.MouseDown, CB05.MouseDown, CB06.MouseDown, CB20.MouseDown, _
+                                       CB07.MouseDown, CB08.MouseDown, CB09.MouseDown, CB10.MouseDown, CB11.MouseDown, CB12.MouseDown, CB13.MouseDown, CB14.MouseDown, CB15.MouseDown, CB16.MouseDown, CB17.MouseDown, CB18.MouseDown, CB19.MouseDown, _
                                        CB21.MouseDown, CB22.MouseDown, CB23.MouseDown, CB24.MouseDown, CB25.MouseDown, _
                                        CB26.MouseDown, CB27.MouseDown, CB28.MouseDown, CB29.MouseDown, CB30.MouseDown, _
                                        CB31.MouseDown, CB32.MouseDown, CB33.MouseDown, CB34.MouseDown, CB35.MouseDown, _
@@ -161,7 +162,7 @@ Partial Public Class FormMain
 
         ' The last two characters of the button name give a zero-based rank index, so CB23 gives
         ' 22. Val returns a Double, hence the CInt conversions below.
-        Dim i As Double = Val(Right(sender.name, 2)) - 1
+        Dim i As Double = Val(Strings.Right(sender.name, 2)) - 1
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' Counts a stop only when its button was not already orange, so repeated left clicks
@@ -205,6 +206,7 @@ Partial Public Class FormMain
     ' Permet d'arrêter la lecture du son correspondant à la pression d'un bouton souris IMMEDIATEMENT.
     Private Sub StopButtons_MouseUp(sender As Object, e As MouseEventArgs) Handles CB01.MouseUp, CB02.MouseUp, _
                                        CB03.MouseUp, CB04.MouseUp, CB05.MouseUp, CB06.MouseUp, CB20.MouseUp, _
+                                       CB07.MouseUp, CB08.MouseUp, CB09.MouseUp, CB10.MouseUp, CB11.MouseUp, CB12.MouseUp, CB13.MouseUp, CB14.MouseUp, CB15.MouseUp, CB16.MouseUp, CB17.MouseUp, CB18.MouseUp, CB19.MouseUp, _
                                        CB21.MouseUp, CB22.MouseUp, CB23.MouseUp, CB24.MouseUp, CB25.MouseUp, _
                                        CB26.MouseUp, CB27.MouseUp, CB28.MouseUp, CB29.MouseUp, CB30.MouseUp, _
                                        CB31.MouseUp, CB32.MouseUp, CB33.MouseUp, CB34.MouseUp, CB35.MouseUp, _
@@ -227,7 +229,7 @@ Partial Public Class FormMain
 
     End Sub
 
-    Private Sub TrackBarTremulantDepth_Scroll(sender As Object, e As EventArgs)
+    Private Sub TrackBarTremulantDepth_Scroll(sender As Object, e As EventArgs) Handles TrackBarTremulantDepth.Scroll
         LabelTremDepth.Text = "Trem. Depth " & TrackBarTremulantDepth.Value
         ' Stored per manual and rank; PanelParamStop_Paint reads the same entry back into the
         ' label and track bar.
@@ -327,7 +329,7 @@ Partial Public Class FormMain
 
 #Region "MENU PARAMETRES / Options Menu Panel"
 
-    Private Sub PictureBoxBkGrnd1_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBoxBkGrnd1_Click(sender As Object, e As EventArgs) Handles PictureBoxBkGrnd1.Click
         ' Each background handler leaves the chosen picture borderless and gives the other five
         ' Fixed3D, so only one looks selected at a time.
         bkGroundStyle = 1
@@ -346,7 +348,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub PictureBoxBkGrnd2_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBoxBkGrnd2_Click(sender As Object, e As EventArgs) Handles PictureBoxBkGrnd2.Click
         bkGroundStyle = 2
         PictureBoxBkGrnd2.BorderStyle = BorderStyle.None
         PictureBoxBkGrnd1.BorderStyle = BorderStyle.Fixed3D
@@ -360,7 +362,7 @@ Partial Public Class FormMain
         backImgObj = PictureBoxBkGrnd2
     End Sub
 
-    Private Sub PictureBoxBkGrnd3_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBoxBkGrnd3_Click(sender As Object, e As EventArgs) Handles PictureBoxBkGrnd3.Click
         bkGroundStyle = 3
         PictureBoxBkGrnd3.BorderStyle = BorderStyle.None
         PictureBoxBkGrnd1.BorderStyle = BorderStyle.Fixed3D
@@ -374,7 +376,7 @@ Partial Public Class FormMain
         backImgObj = PictureBoxBkGrnd3
     End Sub
 
-    Private Sub PictureBoxBkGrnd4_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBoxBkGrnd4_Click(sender As Object, e As EventArgs) Handles PictureBoxBkGrnd4.Click
         bkGroundStyle = 4
         PictureBoxBkGrnd4.BorderStyle = BorderStyle.None
         PictureBoxBkGrnd1.BorderStyle = BorderStyle.Fixed3D
@@ -389,7 +391,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub PictureBoxBkGrnd5_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBoxBkGrnd5_Click(sender As Object, e As EventArgs) Handles PictureBoxBkGrnd5.Click
         bkGroundStyle = 5
         PictureBoxBkGrnd5.BorderStyle = BorderStyle.None
         PictureBoxBkGrnd1.BorderStyle = BorderStyle.Fixed3D
@@ -424,7 +426,7 @@ Partial Public Class FormMain
 
 #Region "MENU TEMPLATE"
 
-    Private Sub Open_Personal_Template(sender As Object, e As EventArgs)
+    Private Sub Open_Personal_Template(sender As Object, e As EventArgs) Handles MenuOpenPersonalTemplate.Click
 
         ' The reset happens before the dialog, so cancelling still leaves the program in its reset
         ' state.
@@ -456,7 +458,7 @@ Partial Public Class FormMain
 
     End Sub
 
-    Private Sub Open_Default_Template(sender As Object, e As EventArgs)
+    Private Sub Open_Default_Template(sender As Object, e As EventArgs) Handles MenuOpenDefaultTemplate.Click
 
         init_All_New()
         iniFile = Application.StartupPath & "\pat files\fenverex.pat"
@@ -467,7 +469,7 @@ Partial Public Class FormMain
 
     End Sub
 
-    Private Sub OpenFenverexExtendedTemplate(sender As Object, e As EventArgs)
+    Private Sub OpenFenverexExtendedTemplate(sender As Object, e As EventArgs) Handles MenuOpenFenverexExtendedTemplate.Click
 
         init_All_New()
         iniFile = Application.StartupPath & "\pat files\fenverex_extended.pat"
@@ -493,7 +495,7 @@ Partial Public Class FormMain
         init_remaining()
     End Sub
 
-    Private Sub Quit(sender As Object, e As EventArgs)
+    Private Sub Quit(sender As Object, e As EventArgs) Handles MenuQuit.Click
         End
     End Sub
 
@@ -501,9 +503,7 @@ Partial Public Class FormMain
         ' permet d' ouvrir un fichier de Pattern ( Fenverex.pat par ex.) et d'en charger le contenu 
         ' dans toutes les structures ad'hoc et donc tous les libellés du programme.
 
-        iniFile = Application.StartupPath & "\pat files\" & patName
-
-        ' Load_Required_Infos reads iniFile, so the path must be assigned before these calls.
+        ' Load_Required_Infos reads iniFile, so the caller assigns the path before these calls.
         Load_Required_Infos()
         Load_Ranks_Infos_from_PAT_file()
 

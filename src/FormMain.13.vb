@@ -274,7 +274,7 @@ Partial Public Class FormMain
         Grid = CShort((TrackBarGrid.Value))
         LabelGrid.Text = Grid.ToString & " x " & Grid.ToString
     End Sub
-    Private Sub RadioButtonButtonID24_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub RadioButtonButtonID24_CheckedChanged(sender As Object, e As System.EventArgs) Handles RadioButtonGenButtonID24.CheckedChanged
         ' CheckedChanged fires for the button being cleared as well as the one being set. The
         ' Checked test makes only the newly selected button write the style.
         If RadioButtonGenButtonID24.Checked = True Then
@@ -298,29 +298,29 @@ Partial Public Class FormMain
         ' handler, not from this click.
         RadioButtonGenButtonID24.Checked = True
     End Sub
-    Private Sub PictureBoxDivRect_Click(sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxDivRect_Click(sender As Object, ByVal e As System.EventArgs) Handles PictureBoxDivRect.Click
         RadioButtonDivRect.Checked = True
     End Sub
-    Private Sub PictureBoxDivRoundID28_Click(sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxDivRoundID28_Click(sender As Object, ByVal e As System.EventArgs) Handles PictureBoxDivRound.Click
         RadioButtonDivRoundID28.Checked = True
     End Sub
-    Private Sub RadioButtonDivRect_CheckedChanged(sender As Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonDivRect_CheckedChanged(sender As Object, ByVal e As System.EventArgs) Handles RadioButtonDivRect.CheckedChanged
         ' Only the button becoming checked writes divisionalStyle, so clearing it leaves the newly
         ' chosen style in place.
         If RadioButtonDivRect.Checked = True Then
             divisionalStyle = 1
         End If
     End Sub
-    Private Sub RadioButtonDivRound_CheckedChanged(sender As Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonDivRound_CheckedChanged(sender As Object, ByVal e As System.EventArgs) Handles RadioButtonDivRoundID28.CheckedChanged
         If RadioButtonDivRoundID28.Checked = True Then
             divisionalStyle = 28
         End If
     End Sub
-    Private Sub TextBoxGenX_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub TextBoxGenX_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxGenX.TextChanged
         ' No bounds here: every keystroke is stored, and non-numeric text stores 0.
         console.generalsPosX = CInt(Val(TextBoxGenX.Text))
     End Sub
-    Private Sub TextBoxGenY_Leave(sender As Object, e As System.EventArgs)
+    Private Sub TextBoxGenY_Leave(sender As Object, e As System.EventArgs) Handles TextBoxGenY.Leave
         Dim gx As Double
 
         gx = Val(TextBoxGenY.Text)
@@ -333,7 +333,7 @@ Partial Public Class FormMain
             TextBoxGenY.Text = CStr(CInt(screenH - 40))
         End If
     End Sub
-    Private Sub TextBoxGenY_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub TextBoxGenY_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxGenY.TextChanged
         Dim gx As Double
 
         gx = Val(TextBoxGenY.Text)
@@ -344,17 +344,17 @@ Partial Public Class FormMain
             console.generalsPosY = CInt(Val(TextBoxGenY.Text))
         End If
     End Sub
-    Private Sub PictureBoxLabel01_Click(sender As Object, e As System.EventArgs)
+    Private Sub PictureBoxLabel01_Click(sender As Object, e As System.EventArgs) Handles PictureBoxLabel01.Click
         ' Picture clicks set labelstyle directly, with no radio button in between.
         labelstyle = 39
     End Sub
-    Private Sub PictureBoxLabel03_Click(sender As Object, e As System.EventArgs)
+    Private Sub PictureBoxLabel03_Click(sender As Object, e As System.EventArgs) Handles PictureBoxLabel03.Click
         labelstyle = 41
     End Sub
-    Private Sub PictureBoxLabel_Click(sender As Object, e As System.EventArgs)
+    Private Sub PictureBoxLabel_Click(sender As Object, e As System.EventArgs) Handles PictureBoxLabel.Click
         labelstyle = 5
     End Sub
-    Private Sub RadioButtonTremFlute8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonTremFlute8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTremFlute8.CheckedChanged
 
         ' This handler does not test Checked, so it also runs when its button is cleared. The
         ' tremulantModel left on the stop is the one written by whichever tremulant handler runs
@@ -366,7 +366,7 @@ Partial Public Class FormMain
         stopRank(activeManual, activeRank).tremulantID = CShort((manual(activeManual).tremID))
         LabelTremulant.Text = CStr(manual(activeManual).tremID)
     End Sub
-    Private Sub RadioButtonTremGambe8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonTremGambe8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTremGambe8.CheckedChanged
 
         ' Model 2. It also runs on uncheck and copies the manual's tremulant ID the same way as
         ' model 1.
@@ -374,14 +374,14 @@ Partial Public Class FormMain
         stopRank(activeManual, activeRank).tremulantID = CShort((manual(activeManual).tremID))
         LabelTremulant.Text = CStr(manual(activeManual).tremID)
     End Sub
-    Private Sub RadioButtonTremTrumpet8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonTremTrumpet8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTremTrumpet8.CheckedChanged
 
         ' Model 3. It has the same uncheck and ID behaviour as model 1.
         stopRank(activeManual, activeRank).tremulantModel = 3
         stopRank(activeManual, activeRank).tremulantID = CShort((manual(activeManual).tremID))
         LabelTremulant.Text = CStr(manual(activeManual).tremID)
     End Sub
-    Private Sub RadioButtonTremSalicet4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonTremSalicet4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTremSalicet4.CheckedChanged
 
         ' Model 4. It has the same uncheck and ID behaviour as model 1.
         stopRank(activeManual, activeRank).tremulantModel = 4

@@ -515,7 +515,7 @@ Partial Public Class FormMain
         pgmax = 2 ' version et installation package
         pgmax += 1 ' Organ
         If CheckBox_Add_Pedal.Checked = True Then pgmax += 1
-        If CheckBox_Add_Great.Checked = True Then pgmax += 1
+        pgmax += 1 ' Great: CREATE_ODF_ writes it whatever its checkbox says
         If CheckBox_Add_Swell.Checked = True Then pgmax += 1
         If CheckBox_Add_Positive.Checked = True Then pgmax += 1
         If CheckBox_Add_Solo.Checked = True Then pgmax += 1
@@ -537,7 +537,7 @@ Partial Public Class FormMain
     End Sub
 
     '============================ ODF =================================================================
-    Private Sub CREATE_ODF_(sender As Object, e As EventArgs)
+    Private Sub CREATE_ODF_(sender As Object, e As EventArgs) Handles Button_create_ODF.Click
         ' Builds the whole ODF as text in formODF.RTB, one ObjectList after another: installation
         ' package, display page, divisions, couplers, display controls, labels, enclosures, ranks,
         ' stop-ranks and stops.

@@ -216,7 +216,7 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub Button_Save_ODF_Click(ByVal sender As System.Object,
-                                      ByVal e As System.EventArgs)
+                                      ByVal e As System.EventArgs) Handles Button_Save_ODF.Click
         Save_the_ODF()
     End Sub
 

@@ -105,7 +105,7 @@ Partial Public Class FormMain
     ''' <summary>
     ''' Manual indices used throughout are 0 pedal, 1 great, 2 swell, 3 positive and 4 choir.
     ''' </summary>
-    Private Sub RadioButtonGreat_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonGreat_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonGreat.CheckedChanged
         If RadioButtonGreat.Checked Then
             activeManual = 1
         End If
@@ -115,7 +115,7 @@ Partial Public Class FormMain
         activeRank = structures.nbr_Of_Ranks
     End Sub
 
-    Private Sub RadioButtonswell_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonswell_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonSwell.CheckedChanged
         If RadioButtonSwell.Checked Then
             activeManual = 2
         End If
@@ -124,7 +124,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub RadioButtonpositive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonpositive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonPositive.CheckedChanged
         If RadioButtonPositive.Checked Then
             activeManual = 3
         End If
@@ -132,7 +132,7 @@ Partial Public Class FormMain
         activeRank = structures.nbr_Of_Ranks
     End Sub
 
-    Private Sub RadioButtonChoir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonChoir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonChoir.CheckedChanged
         If RadioButtonChoir.Checked Then
             activeManual = 4
         End If
@@ -140,7 +140,7 @@ Partial Public Class FormMain
         activeRank = structures.nbr_Of_Ranks
     End Sub
 
-    Private Sub RadioButtonPedal_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonPedal_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonPedal.CheckedChanged
         If RadioButtonPedal.Checked Then
             activeManual = 0
         End If
@@ -148,7 +148,7 @@ Partial Public Class FormMain
         activeRank = structures.nbr_Of_Ranks
     End Sub
 
-    Private Sub CheckBox_Add_Swell_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Add_Swell_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Swell.CheckedChanged
         If CheckBox_Add_Swell.Checked Then
             structures.manual(2).is_Actived = True
             CheckBox_Add_Swell.BackColor = Color.DarkGreen
@@ -185,7 +185,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub CheckBox_Add_Positive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Add_Positive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Positive.CheckedChanged
         If CheckBox_Add_Positive.Checked Then
             structures.manual(3).is_Actived = True
             CheckBox_Add_Positive.BackColor = Color.DarkBlue
@@ -210,7 +210,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub CheckBox_Add_Choir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Add_Choir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Solo.CheckedChanged
         ' The choir division is driven by CheckBox_Add_Solo and stored in manual(4).
         If CheckBox_Add_Solo.Checked Then
             structures.manual(4).is_Actived = True
@@ -233,7 +233,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub CheckBox_Add_Great_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Add_Great_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Great.CheckedChanged
         ' Here the manual state is taken directly from the checkbox, and the coupler enables below
         ' read it, so it must be set first.
         structures.manual(1).is_Actived = CheckBox_Add_Great.Checked
@@ -256,7 +256,7 @@ Partial Public Class FormMain
         CheckBoxCoupler36.Enabled = structures.manual(1).is_Actived And structures.manual(0).is_Actived
     End Sub
 
-    Private Sub CheckBox_Add_Pedal_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Add_Pedal_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Pedal.CheckedChanged
         structures.manual(0).is_Actived = CheckBox_Add_Pedal.Checked
         CheckBoxCoupler01.Enabled = structures.manual(0).is_Actived
         CheckBoxCoupler02.Enabled = structures.manual(0).is_Actived
@@ -274,7 +274,7 @@ Partial Public Class FormMain
         CheckBoxCoupler38.Enabled = structures.manual(0).is_Actived And structures.manual(2).is_Actived
     End Sub
 
-    Private Sub TrackBarVolume36_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBarVolume36_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarVolume36.Scroll
         Labelvolume36.Text = "Bass"
         ' Volume and reverb changes are written to the rank at the current activeManual and
         ' activeRank.
@@ -282,18 +282,18 @@ Partial Public Class FormMain
         LabelBassVolume.Text = TrackBarVolume36.Value.ToString + " dB"
     End Sub
 
-    Private Sub TrackBarVolume96_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBarVolume96_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarVolume96.Scroll
         LabelVolume96.Text = "Treeble"
         structures.stopRank(activeManual, activeRank).volume96 = TrackBarVolume96.Value
         LabelTreebleVolume.Text = TrackBarVolume96.Value.ToString + " dB"
     End Sub
 
-    Private Sub TrackBarReverb_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBarReverb_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarReverb.Scroll
         LabelReverb.Text = TrackBarReverb.Value & " (ms)"
         structures.stopRank(activeManual, activeRank).reverbTail = TrackBarReverb.Value
     End Sub
 
-    Private Sub TextBoxPitch36_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxPitch36_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxPitch36.TextChanged
         If Val(TextBoxPitch36.Text) > 9000 Then
             ' Assigning Text raises TextChanged again, and that nested call sees the value already
             ' inside the range. Val reads only the leading number, so "9500x" becomes 9000 and
@@ -306,7 +306,7 @@ Partial Public Class FormMain
         structures.stopRank(activeManual, activeRank).pitch36 = CInt(Val(TextBoxPitch36.Text))
     End Sub
 
-    Private Sub TextBoxPitch96_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxPitch96_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxPitch96.TextChanged
         If Val(TextBoxPitch96.Text) > 9000 Then
             TextBoxPitch96.Text = 9000
         End If
@@ -316,13 +316,13 @@ Partial Public Class FormMain
         structures.stopRank(activeManual, activeRank).pitch96 = CInt(Val(TextBoxPitch96.Text))
     End Sub
 
-    Private Sub TrackBarTuningError_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBarTuningError_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarTuningError.Scroll
         ' The trackbar step is a fifth of a unit, so a position of 7 gives 1.4.
         maxTuningError = Val(TrackBarTuningError.Value) / 5
         LabelTuningError.Text = maxTuningError.ToString
     End Sub
 
-    Private Sub TextBoxKeyGreat_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxKeyGreat_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxKeyGreat.LostFocus
         Dim valNbrOfKeys As Double = Val(TextBoxKeyGreat.Text)
         ' This runs only on LostFocus, so the range is enforced when the user leaves the box.
         ' Val("abc") is 0, which is raised to 12. CInt rounds half to even, so 44.5 gives 44 keys.
@@ -338,7 +338,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub TextBoxKeyPosit_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxKeyPosit_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxKeyPosit.LostFocus
         Dim valNbrOfKeys As Double = Val(TextBoxKeyPosit.Text)
         If valNbrOfKeys > 61 Then
             TextBoxKeyPosit.Text = 61
@@ -352,7 +352,7 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub TextBoxKeySwell_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxKeySwell_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxKeySwell.LostFocus
         Dim valNbrOfKeys As Double = Val(TextBoxKeySwell.Text)
         If valNbrOfKeys > 61 Then
             TextBoxKeySwell.Text = 61
@@ -365,7 +365,7 @@ Partial Public Class FormMain
         structures.manual(2).numberOfKeys = CInt(valNbrOfKeys)
     End Sub
 
-    Private Sub TextBoxKeyChoir_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxKeyChoir_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxKeyChoir.LostFocus
         Dim valNbrOfKeys As Double = Val(TextBoxKeyChoir.Text)
         If valNbrOfKeys > 61 Then
             TextBoxKeyChoir.Text = 61
@@ -378,7 +378,7 @@ Partial Public Class FormMain
         structures.manual(4).numberOfKeys = CInt(valNbrOfKeys)
     End Sub
 
-    Private Sub TextBoxKeyPedal_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxKeyPedal_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxKeyPedal.LostFocus
         Dim valNbrOfKeys As Double = Val(TextBoxKeyPedal.Text)
         ' The pedalboard is limited to 32 keys, while manuals allow up to 61.
         If valNbrOfKeys > 32 Then
@@ -392,7 +392,7 @@ Partial Public Class FormMain
         structures.manual(0).numberOfKeys = CInt(valNbrOfKeys)
     End Sub
 
-    Private Sub Button_Show_Edit_ODF(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Show_Edit_ODF(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Edit_ODF.Click
 
         ' The buffer is copied into the editor only while the editor is empty, so text already
         ' there is never replaced.
@@ -400,13 +400,13 @@ Partial Public Class FormMain
         FormODF.Show()
     End Sub
 
-    Private Sub TextBoxSampleFolder_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxSampleFolder_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxSampleSet.TextChanged
         ' The sample set is stored per rank, not per manual and rank. The value is taken from
         ' TextBoxSampleSet, and non-numeric text becomes 0.
         structures.Rank(activeRank).sampleSet = Val(TextBoxSampleSet.Text)
     End Sub
 
-    Private Sub CheckBoxRelease_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxRelease_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxMediumRelease.CheckedChanged
         If CheckBoxMediumRelease.Checked Then
             ' The flag is stored as the string "Y" or "N", not as a Boolean.
             structures.Rank(activeRank).withSeparateMediumRelease = "Y"
@@ -415,21 +415,21 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub RadioButton_Transpo3rd(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton_Transpo3rd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTranspo3.CheckedChanged
         ' Transposition is stored in cents, 100 per semitone: 400 is four semitones, 700 seven,
         ' 1000 ten, and 1200 an octave.
         structures.stopRank(activeManual, activeRank).transpo = 400
     End Sub
 
-    Private Sub RadioButton_Transpo0(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton_Transpo0(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTranspo0.CheckedChanged
         structures.stopRank(activeManual, activeRank).transpo = 0
     End Sub
 
-    Private Sub RadioButton_Transpo5th(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton_Transpo5th(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTranspo5.CheckedChanged
         structures.stopRank(activeManual, activeRank).transpo = 700
     End Sub
 
-    Private Sub RadioButton_Transpo7th(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton_Transpo7th(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTranspo7.CheckedChanged
         structures.stopRank(activeManual, activeRank).transpo = 1000
     End Sub
 
@@ -444,11 +444,11 @@ Partial Public Class FormMain
         structures.stopRank(activeManual, activeRank).transpo = -1200
     End Sub
 
-    Private Sub TextBoxDisplayedName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxDisplayedName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxDisplayedName.TextChanged
         structures.stopRank(activeManual, activeRank).displayedName = TextBoxDisplayedName.Text
     End Sub
 
-    Private Sub AllSwellIsEnclosed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AllSwellIsEnclosed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuAllSwellEnclosed.Click
         ' The menu check state is toggled here by hand. Ranks are enclosed only when the item
         ' becomes checked; unchecking leaves their enclosure values as they are.
         menuAllSwellEnclosed.Checked = Not menuAllSwellEnclosed.Checked
@@ -464,7 +464,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub AllPositiveIsEnclosed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AllPositiveIsEnclosed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuAllPositiveEnclosed.Click
         menuAllPositiveEnclosed.Checked = Not menuAllPositiveEnclosed.Checked
         If menuAllPositiveEnclosed.Checked Then
             For i As Integer = 0 To structures.nbr_Of_Ranks - 1
@@ -475,7 +475,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub AllChoirIsEnclosed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AllChoirIsEnclosed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuAllChoirEnclosed.Click
         menuAllChoirEnclosed.Checked = Not menuAllChoirEnclosed.Checked
         If menuAllChoirEnclosed.Checked Then
             For i As Integer = 0 To structures.nbr_Of_Ranks - 1

@@ -30,7 +30,7 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub CheckBoxIsEnclosed_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxIsEnclosed_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxIsEnclosed.CheckedChanged
         Dim m, i As Integer
         ' Only the checked state is handled; unchecking leaves the stored enclosure as it is.
         If CheckBoxIsEnclosed.Checked = True Then
@@ -48,7 +48,7 @@ Partial Public Class FormMain
     End Sub
     ' ============== make custom Organ ==========================================
 
-    Private Sub Prepare_CustomOrgan_Settings(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Prepare_CustomOrgan_Settings(ByVal sender As Object, ByVal e As EventArgs) Handles Menu_Save_Custom_Organ_Settings.Click, ButtonSaveCOD.Click
 
         ' Order matters here. write_Custom_Organ_Settings empties RTBox before writing, so it must
         ' run first. Every later writer appends, so the file sections appear in call order.
@@ -322,6 +322,21 @@ Partial Public Class FormMain
             End If
             If CheckBoxCoupler33.Checked = True Then
                 .Text += vbLf & "c33=Y"
+            End If
+            If CheckBoxCoupler34.Checked = True Then
+                .Text += vbLf & "c34=Y"
+            End If
+            If CheckBoxCoupler35.Checked = True Then
+                .Text += vbLf & "c35=Y"
+            End If
+            If CheckBoxCoupler36.Checked = True Then
+                .Text += vbLf & "c36=Y"
+            End If
+            If CheckBoxCoupler37.Checked = True Then
+                .Text += vbLf & "c37=Y"
+            End If
+            If CheckBoxCoupler38.Checked = True Then
+                .Text += vbLf & "c38=Y"
             End If
             .Text += vbLf
         End With

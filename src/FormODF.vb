@@ -19,6 +19,7 @@ Public Class FormODF
         searched = sender.text
         ' Find runs without MatchCase, so this lower-case tag matches the header in any casing.
         If searched = "<Label>" Then searched = "<customdisplaylabel>"
+        If searched = "<Required>" Then searched = "<requiredinstallationpackage>"
         If structures.French Then ButtonFind.Text = "CHERCHER" Else ButtonFind.Text = "SEARCH"
     End Sub
 
