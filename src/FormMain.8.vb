@@ -69,7 +69,8 @@ Partial Public Class FormMain
             End If
             Exit Sub
         End Try
-        Dim textLen As Integer = Microsoft.VisualBasic.Len(FormODF.RTB.Text)
+        ' The plain-text file may hold no carriage return where the text has one, so they aren't counted.
+        Dim textLen As Integer = Microsoft.VisualBasic.Len(FormODF.RTB.Text.Replace(vbCr, ""))
 
         Dim nbrCharSaved As Integer = 0
         Dim fileOpened As IO.FileInfo

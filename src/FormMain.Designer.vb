@@ -3485,6 +3485,7 @@ Partial Class FormMain
         Me.RTBox.Name = "RTBox"
         Me.RTBox.Size = New System.Drawing.Size(452, 127)
         Me.RTBox.TabIndex = 17
+        Me.RTBox.WordWrap = False
         '
         'FormMain
         '

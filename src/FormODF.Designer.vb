@@ -54,6 +54,7 @@ Partial Class FormODF
         Me.RTB.Size = New System.Drawing.Size(992, 635)
         Me.RTB.TabIndex = 2
         Me.RTB.Text = ""
+        Me.RTB.WordWrap = False
         '
         'Button_Save_ODF
         '
