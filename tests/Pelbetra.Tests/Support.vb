@@ -101,15 +101,31 @@ Module Support
         Next
     End Sub
 
+    ' A window whose answer runs (and may wait in a dialog it opened), or an answer not yet begun.
+    Private ReadOnly acting As New List(Of Form)
+    Private pending As Boolean
+
     Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
         Dim w As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal And f.Visible)
-        If w Is Nothing Then Exit Sub
+        If w Is Nothing OrElse pending OrElse acting.Contains(w) Then Exit Sub
         Dim text = w.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If text IsNot Nothing Then
             Messages.Add(text.GetValue(w))
             Press(w, "OK")
         ElseIf answers.Count > 0 Then
-            answers.Dequeue()(w)
+            ' Begun from the message loop, not from this tick: Mono fires no tick while one runs,
+            ' and the answer may open a dialog of its own.
+            Dim a = answers.Dequeue()
+            pending = True
+            w.BeginInvoke(New Action(Sub()
+                                         pending = False
+                                         acting.Add(w)
+                                         Try
+                                             a(w)
+                                         Finally
+                                             acting.Remove(w)
+                                         End Try
+                                     End Sub))
         Else
             ' Nothing was asked of this window: cancel it rather than wait forever.
             Press(w, "Cancel")

@@ -1,0 +1,12 @@
+Public Class StartTests
+    <Fact>
+    Public Sub FirstStartAsksForTheTwoFoldersThenOpensTheMainWindow()
+        Dim f = Main()
+        Assert.True(PathsAsked)
+        Assert.True(f.Visible)
+        Assert.Equal(Packages, File.ReadAllText(Path.Combine(DataFolder, "package_path.txt")).Trim())
+        Assert.Equal(CustomFolder, f.ODF_Path)
+        Assert.False(f.Menu_Options.Enabled)
+        Assert.Equal("890000", f.TextBoxUniqueID.Text)
+    End Sub
+End Class
