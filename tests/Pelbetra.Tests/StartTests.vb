@@ -6,7 +6,7 @@ Public Class StartTests
         Assert.True(f.Visible)
         Assert.Equal(Packages, File.ReadAllText(Path.Combine(DataFolder, "package_path.txt")).Trim())
         Assert.Equal(CustomFolder, f.ODF_Path)
-        Assert.False(f.Menu_Options.Enabled)
-        Assert.Equal("890000", f.TextBoxUniqueID.Text)
+        Assert.False(MenusAtStart)
+        Assert.Equal("890000", UniqueIDAtStart)
     End Sub
 End Class

@@ -13,6 +13,9 @@ Module Support
     Public ReadOnly DataFolder As String = Path.Combine(Application.StartupPath, "data")
     ''' <summary>FormPaths asked for the folders when the main window started.</summary>
     Public PathsAsked As Boolean
+    ''' <summary>Options, Parameters and Tools menus usable, and the unique ID shown, right after the start.</summary>
+    Public MenusAtStart As Boolean
+    Public UniqueIDAtStart As String
     ''' <summary>Texts of the message boxes answered since the last Answer.</summary>
     Public ReadOnly Messages As New List(Of String)
 
@@ -44,6 +47,8 @@ Module Support
                    Sub(w) paths.Button_closeForm2.PerformClick())
             f.Show()
             Application.DoEvents()
+            MenusAtStart = f.Menu_Options.Enabled Or f.Menu_Parameters.Enabled Or f.Menu_Tools.Enabled
+            UniqueIDAtStart = f.TextBoxUniqueID.Text
         End If
         Return f
     End Function
