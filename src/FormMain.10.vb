@@ -629,7 +629,7 @@ Partial Public Class FormMain
         PanelRank_Paint(Nothing, Nothing)
         PanelParamStop_Paint(Nothing, Nothing)
 
-        If requiredPattern <> patternName Then
+        If requiredPattern <> patternName.ToUpper Then
             FormODF.RTB.Text = "Please, load the right pattern (" & requiredPattern & ") and try again.".ToUpper
         Else
             FormODF.RTB.Text = "Please, check your organ (authorised manuals, number of notes, enclosures ...) then press ""CREATE CUSTOM ORGAN""".ToUpper

@@ -87,11 +87,12 @@ Partial Public Class FormMain
         ' enclosed.
         If stopRank(m, r).enclosure > 0 Then
 
+            ' L'enclosure de cette PALANGA existe déjà, donc on met en place son paramètre cabmod 
+            ' (before the box is checked, whose handler raises a model 0 to 1)
+            NumericSwellBox.Value = stopRank(CInt(activeManual), CInt(activeRank)).swellBoxModel
             CheckBoxIsEnclosed.Checked = True
             LabelEnclosure.Text = stopRank(m, r).enclosure
 
-            ' L'enclosure de cette PALANGA existe déjà, donc on met en place son paramètre cabmod 
-            NumericSwellBox.Value = stopRank(CInt(activeManual), CInt(activeRank)).swellBoxModel
             NumericSwellBox.Enabled = True
         Else
 
