@@ -111,10 +111,11 @@ Partial Public Class FormMain
 
     Private Sub PanelCouplers_Paint(sender As Object, e As PaintEventArgs) Handles PanelCouplers.Paint
 
-        ' Coupler boxes 22 to 24 follow the solo option and are re-evaluated on every paint.
-        CheckBoxCoupler22.Enabled = CheckBox_Add_Solo.Checked
-        CheckBoxCoupler23.Enabled = CheckBox_Add_Solo.Checked
-        CheckBoxCoupler24.Enabled = CheckBox_Add_Solo.Checked
+        ' Coupler boxes 22 to 24 (choir and great) follow both options and are re-evaluated on
+        ' every paint.
+        CheckBoxCoupler22.Enabled = CheckBox_Add_Solo.Checked And CheckBox_Add_Great.Checked
+        CheckBoxCoupler23.Enabled = CheckBox_Add_Solo.Checked And CheckBox_Add_Great.Checked
+        CheckBoxCoupler24.Enabled = CheckBox_Add_Solo.Checked And CheckBox_Add_Great.Checked
 
     End Sub
 

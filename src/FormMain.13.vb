@@ -252,6 +252,11 @@ Partial Public Class FormMain
         End If
     End Sub
     Private Sub TextBoxShortDuration_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxShortDuration.TextChanged
+        ' Stored as the medium duration is, within 1 to 1999 ms.
+        Dim i As Integer = CInt((Val(TextBoxShortDuration.Text)))
+        If i > 0 And i < manualBasicCode Then
+            Rank(activeRank).shortDuration = CStr(i)
+        End If
     End Sub
     Private Sub CheckBoxEnclosurePage_CheckedChanged(sender As Object, ByVal e As System.EventArgs) Handles CheckBoxEnclosurePage.CheckedChanged
         ' The setting follows the box on every change, so checking the box in code updates it as
