@@ -5,8 +5,6 @@ Partial Public Class FormMain
 
     Public Sub Save_the_ODF()
         Dim ODF_Path2 As String = ""
-        ' PlainText writes the raw text without RTF markup, so the file on disk is the XML itself.
-        Me.filetype = RichTextBoxStreamType.PlainText
         ' The name is the trimmed organ name plus uniqueID in brackets, followed by the extension.
         ' For example, " Aria " with uniqueID 42 gives "Aria-(42)" followed by the extension.
         ODF_Name = Trim(TextBoxOrganName.Text) + "-(" + uniqueID.ToString + ")" + ".CustomOrgan_Hauptwerk_xml"
@@ -54,7 +52,7 @@ Partial Public Class FormMain
         If FormODF.RTB.Text = Nothing Then MsgBox("ODF empty")
         Try
             Button_Save_ODF.BackColor = Color.Orange
-            FormODF.RTB.SaveFile(path, filetype)
+            IO.File.WriteAllText(path, FormODF.RTB.Text)
         Catch ex As System.Exception
             Button_Save_ODF.BackColor = Color.Red
             If structures.French = True Then
@@ -69,15 +67,14 @@ Partial Public Class FormMain
             End If
             Exit Sub
         End Try
-        ' The plain-text file may hold no carriage return where the text has one, so they aren't counted.
-        Dim textLen As Integer = Microsoft.VisualBasic.Len(FormODF.RTB.Text.Replace(vbCr, ""))
+        Dim textLen As Integer = Microsoft.VisualBasic.Len(FormODF.RTB.Text)
 
         Dim nbrCharSaved As Integer = 0
         Dim fileOpened As IO.FileInfo
         ' Saves again until the file length in bytes reaches the text length in characters. With
         ' empty text, textLen is 0 and the loop body never runs.
         Do Until nbrCharSaved >= textLen
-            FormODF.RTB.SaveFile(path, filetype)
+            IO.File.WriteAllText(path, FormODF.RTB.Text)
             fileOpened = My.Computer.FileSystem.GetFileInfo(path)
             nbrCharSaved = CInt(fileOpened.Length)
             ' The maximum is reset on every pass to the current text length.
@@ -92,13 +89,13 @@ Partial Public Class FormMain
         Button_Save_ODF.BackColor = Color.ForestGreen
         ' Each language flag that is true shows its own message box.
         If structures.French = True Then
-            MsgBox("Votre ODF a été sauvegardé comme : " + vbCrLf + path + vbCrLf + "Taille du fichier ODF = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lignes de code XML.")
+            MsgBox(ODF_Path2 + "Votre ODF a été sauvegardé comme : " + vbCrLf + path + vbCrLf + "Taille du fichier ODF = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lignes de code XML.")
         End If
         If structures.Italian = True Then
-            MsgBox("il vostro ODF è stato salvato come : " + vbCrLf + path + vbCrLf + "Dimensione del file ODF = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lignes de code XML.")
+            MsgBox(ODF_Path2 + "il vostro ODF è stato salvato come : " + vbCrLf + path + vbCrLf + "Dimensione del file ODF = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lignes de code XML.")
         End If
         If structures.English = True Then
-            MsgBox("Your ODF has been saved as : " + vbCrLf + path + vbCrLf + "ODF length = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lines of XML code.")
+            MsgBox(ODF_Path2 + "Your ODF has been saved as : " + vbCrLf + path + vbCrLf + "ODF length = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lines of XML code.")
         End If
     End Sub
 

@@ -69,6 +69,8 @@ Public Class FormODF
             If startPoint <= 1 Then Exit Sub
 
             searchPoint = RTB.Find(searched, startPoint, RichTextBoxFinds.None)
+            ' Mono's Find leaves the selection where it was: the caret goes to the hit, as SEARCH does.
+            If searchPoint > 0 Then RTB.SelectionStart = searchPoint
             With RTB
                 .SelectionFont = New Font("Verdana", 12, FontStyle.Bold)
                 .SelectionColor = Color.Red
