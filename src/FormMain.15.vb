@@ -304,10 +304,10 @@ Partial Public Class FormMain
         init_custom_button(8, 90, 30, Color.Black, "TabWhite", 9)
         init_custom_button(9, 90, 30, Color.White, "TabRed", 9)
         init_custom_button(10, 90, 30, Color.Black, "TabYellow", 9)
-        ' Style 0 is the .COD default (Load_CustomOrgan_Setting).
+        ' Style 0 is the .COD default (Load_CustomOrgan_Setting); the style method recomputes
+        ' every position.
         WhiteSmall(Nothing, Nothing)
 
-        compute_All_XY_Positions()
         PanelConsole_Paint(Nothing, Nothing)
         PanelRank_Paint(Nothing, Nothing)
         PanelSamples_Paint(Nothing, Nothing)
