@@ -146,15 +146,7 @@ Partial Public Class FormMain
                 PictureBoxBkGrnd6.Image = Image.FromFile(customImage.file)
                 backImgObj = PictureBoxBkGrnd6
             Catch
-                If French Then
-                    MsgBox("Fenverex ne trouve pas votre image " & customImage.name & vbCrLf & "dans le dossier " & customImage.folder)
-                End If
-                If Italian Then
-                    MsgBox("Fenverex non trova la vostra immagine " & customImage.name & vbCrLf & "nella cartella " & customImage.folder)
-                End If
-                If English Then
-                    MsgBox("Fenverex does not find your image " & customImage.name & vbCrLf & "in the folder " & customImage.folder)
-                End If
+                image_not_found(customImage.name, customImage.folder)
                 bkGroundStyle = 1
                 PictureBoxBkGrnd1_Click(Nothing, Nothing)
             End Try
@@ -452,6 +444,10 @@ Partial Public Class FormMain
                 ' The reverb tail defaults to manualBasicCode when the key is missing.
                 default_value = manualBasicCode
                 stopRank(j, k).reverbTail = Val(read_inifile.read_ini(filePath, section, keyname, default_value))
+                ' write_ranks_settings keeps the truncation mode in the stop's [RANK_nn] section.
+                keyname = "truncationMode"
+                default_value = 1
+                stopRank(j, k).truncationMode = Val(read_inifile.read_ini(filePath, "RANK_" & Format(k, "00"), keyname, default_value))
             Next
         Next
 
@@ -638,6 +634,19 @@ Partial Public Class FormMain
         TextBoxNbTotalStops.Text = totalStopsCount
         ButtonSaveCOD.Visible = True
 
+    End Sub
+
+    ''' <summary>The message of an image that can't be read, in the language chosen.</summary>
+    Private Sub image_not_found(name As String, folder As String)
+        If French Then
+            MsgBox("Fenverex ne trouve pas votre image " & name & vbCrLf & "dans le dossier " & folder)
+        End If
+        If Italian Then
+            MsgBox("Fenverex non trova la vostra immagine " & name & vbCrLf & "nella cartella " & folder)
+        End If
+        If English Then
+            MsgBox("Fenverex does not find your image " & name & vbCrLf & "in the folder " & folder)
+        End If
     End Sub
 
 End Class

@@ -438,7 +438,7 @@ Partial Public Class FormMain
         OpenFileDialog1.FileName = fileNameReturned
         OpenFileDialog1.InitialDirectory = Application.StartupPath & "\pat files"
         OpenFileDialog1.DefaultExt = "PAT"
-        OpenFileDialog1.Filter = "Sample Set Pattern (*.PAT)|*.PAT"
+        OpenFileDialog1.Filter = "Sample Set Pattern (*.PAT)|*.PAT;*.pat"
 
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
 
@@ -504,6 +504,9 @@ Partial Public Class FormMain
     Private Sub open_a_pattern(patName)
         ' permet d' ouvrir un fichier de Pattern ( Fenverex.pat par ex.) et d'en charger le contenu 
         ' dans toutes les structures ad'hoc et donc tous les libellés du programme.
+
+        ' Only Open_Personal_Template and write_required turn it off for the unregistered program.
+        allowCustomSamplesetODF = True
 
         ' Load_Required_Infos reads iniFile, so the caller assigns the path before these calls.
         Load_Required_Infos()

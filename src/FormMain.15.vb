@@ -219,8 +219,9 @@ Partial Public Class FormMain
         activeManual = 1
         activeRank = 0
 
-        ' Only Open_Personal_Template and write_required turn it off for the unregistered program.
-        allowCustomSamplesetODF = True
+        ' No pattern stays open: each template opener names its own after this reset.
+        PatternName = ""
+        TextBoxPatternName.Text = PatternName
     End Sub
 
     ''' <summary>

@@ -105,11 +105,17 @@ Partial Public Class FormMain
 
     Private Sub MenuCustomImg_Click(sender As Object, e As EventArgs) Handles MenuCustomImg.Click
         OpenFileDialog1.FileName = ""
-        OpenFileDialog1.Filter = "Images (*.JPG;*.PNG;*.BMP)|*.JPG;*.PNG;*.BMP"
+        OpenFileDialog1.Filter = "Images (*.JPG;*.PNG;*.BMP)|*.JPG;*.PNG;*.BMP;*.jpg;*.png;*.bmp"
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' As Load_CustomOrgan_Setting: an image that can't be read leaves the background as it was.
+            Try
+                PictureBoxBkGrnd6.Image = Image.FromFile(OpenFileDialog1.FileName)
+            Catch
+                image_not_found(OpenFileDialog1.SafeFileName, Path.GetDirectoryName(OpenFileDialog1.FileName))
+                Exit Sub
+            End Try
             customImage.file = OpenFileDialog1.FileName
             customImage.name = OpenFileDialog1.SafeFileName
-            PictureBoxBkGrnd6.Image = Image.FromFile(customImage.file)
             PictureBoxBkGrnd6_Click(Nothing, Nothing)
         End If
     End Sub

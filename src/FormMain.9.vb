@@ -64,8 +64,6 @@ Partial Public Class FormMain
 
 
     Public Sub save_COD_File()
-        ' PlainText makes SaveFile write the bare text, with no RTF markup.
-        filetype = RichTextBoxStreamType.PlainText
         Dim dt As String = Format(Now, "MMM-dd-yyyy h-mm")
         Try
             SaveFileDialog1.AddExtension = True
@@ -77,7 +75,8 @@ Partial Public Class FormMain
             ' Cancelling the dialog leaves without saving and without a message.
             If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim path As String = SaveFileDialog1.FileName
-            RTBox.SaveFile(path, filetype)
+            ' The bare text, as UTF-8 (SaveFile writes ASCII under Mono).
+            IO.File.WriteAllText(path, RTBox.Text)
         Catch
             If French = True Then
                 MsgBox("Les réglages de votre orgue n'ont pas pu être sauvés.")

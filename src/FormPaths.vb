@@ -72,6 +72,7 @@ Public Class FormPaths
                 Print(1, Label_custom.Text)
                 Label_custom.BackColor = Color.LightGreen
                 FormMain.prefCustomOrganFolder = Label_custom.Text
+                FormMain.ODF_Path = Label_custom.Text
 
             Catch
             Finally

@@ -99,14 +99,12 @@ Public Class OdfTests
     End Sub
 
     <Fact>
-    Public Sub UnregisteredPersonalPatternOrForeignPackageGivesTheNoticeAndNoSave()
+    Public Sub UnregisteredPersonalPatternGivesTheNoticeAndNoSaveEvenAfterResetAndACodReload()
         Dim dir = Path.Combine(Path.GetTempPath(), "pelbetra-odf-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
-        Dim shipped = Path.Combine(Application.StartupPath, "pat files", "fenverex.pat")
         Dim own = Path.Combine(dir, "own.pat")
-        Dim foreign = Path.Combine(dir, "foreign.pat")
-        File.Copy(shipped, own)
-        File.WriteAllText(foreign, File.ReadAllText(shipped).Replace("PackageID=1154", "PackageID=2222"))
+        Dim cod = Path.Combine(dir, "own.COD")
+        File.Copy(Path.Combine(Application.StartupPath, "pat files", "fenverex.pat"), own)
         Dim f = Main()
 
         Answer(FileName(own))
@@ -115,13 +113,11 @@ Public Class OdfTests
         f.Button_create_ODF.PerformClick()
         AssertNotice(f)
 
-        ' Cancelling the next personal pattern resets the permission but keeps the foreign package:
-        ' only the rule of write_required can give the notice.
-        Answer(FileName(foreign))
-        f.MenuOpenPersonalTemplate.PerformClick()
-        Answer()
-        f.MenuOpenPersonalTemplate.PerformClick()
-        Assert.Equal("foreign.pat", f.PatternName)
+        Answer(FileName(cod))
+        f.Menu_Save_Custom_Organ_Settings.PerformClick()
+        f.MenuResetAll.PerformClick()
+        Answer(FileName(cod))
+        f.Menu_Load_Custom_Organ_Setting.PerformClick()
         f.Button_create_ODF.PerformClick()
         AssertNotice(f)
         Directory.Delete(dir, True)

@@ -5,14 +5,27 @@ Public Class PatternTests
         Return f.PanelRank.Controls("cb" & Format(rankIndex + 1, "00"))
     End Function
 
+    ''' <summary>What the personal template dialog listed in the folder it opened in.</summary>
+    Private Shared listed As New List(Of String)
+
     Private Shared Function OpenPersonal(name As String, text As String) As FormMain
         Dim f = WithPattern(Function(m) m.MenuOpenDefaultTemplate)
         Directory.CreateDirectory(TempFolder)
         Dim pat = Path.Combine(TempFolder, name)
         File.WriteAllText(pat, text)
-        Answer(FileName(pat))
+        listed.Clear()
+        Answer(Sub(w)
+                   For Each view In Descendants(w).OfType(Of ListView)()
+                       listed.AddRange(view.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                   Next
+                   FileName(pat)(w)
+               End Sub)
         f.MenuOpenPersonalTemplate.PerformClick()
         Return f
+    End Function
+
+    Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Descendants(x)))
     End Function
 
     <Fact>
@@ -83,6 +96,7 @@ Public Class PatternTests
 
         Assert.False(CBool(structures.registred))
         Assert.False(structures.allowCustomSamplesetODF)
+        Assert.Contains("fenverex.pat", listed)
     End Sub
 
     <Fact>

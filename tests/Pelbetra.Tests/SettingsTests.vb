@@ -22,7 +22,7 @@ Public Class SettingsTests
     End Function
 
     <Fact>
-    Public Sub CodSavedThenLoadedOnTheSamePatternGivesTheSameOrganBack()
+    Public Sub CodSavedThenLoadedAfterResetAsksForItsPatternThenGivesTheSameOrganBack()
         Dim f = StAnne()
         Dim cod = Path.Combine(TempDir, "organ.COD")
         f.CheckBox_Add_Pedal.Checked = True
@@ -37,7 +37,11 @@ Public Class SettingsTests
         f.RadioButtonSwell.Checked = True
         ClickStop(f, 2)
         ClickStop(f, 6)
-        f.TextBoxDisplayedName.Text = "Cornopean 8"
+        f.TextBoxOrganName.Text = "Orgue Sainte-Cécile"
+        f.TextBoxDisplayedName.Text = "Flûte harmonique"
+        f.NumericTruncation.Value = 2
+        f.TrackBarReverb.Value = 800
+        Raise(f.TrackBarReverb, "OnScroll")
         f.TrackBarVolume36.Value = -5
         Raise(f.TrackBarVolume36, "OnScroll")
         f.RadioButtonTranspo5.Checked = True
@@ -58,6 +62,12 @@ Public Class SettingsTests
         Answer(FileName(cod))
         f.Menu_Save_Custom_Organ_Settings.PerformClick()
         f.MenuResetAll.PerformClick()
+        ' Reset all leaves no pattern open: the .COD asks for its own first.
+        Assert.Equal("", f.TextBoxPatternName.Text)
+        Answer(FileName(cod))
+        f.Menu_Load_Custom_Organ_Setting.PerformClick()
+        Assert.EndsWith("STE-ANNE.PAT", Assert.Single(Messages))
+        Assert.Empty(CheckedStops())
         StAnne()
         Answer(FileName(cod))
         f.Menu_Load_Custom_Organ_Setting.PerformClick()
@@ -66,7 +76,8 @@ Public Class SettingsTests
         Assert.Equal(stops, CheckedStops())
         Assert.Equal(saved, stops.Select(Function(s) structures.stopRank(s \ 100, s Mod 100)))
         Dim t = saved(4)
-        Assert.Equal(("Cornopean 8", -5, 700, 3, 2, 3S, 3S), (t.displayedName, t.volume36, t.transpo, t.enclosure, t.swellBoxModel, t.tremulantModel, t.tremulantID))
+        Assert.Equal(("Flûte harmonique", -5, 700, 3, 2, 3S, 3S, 2S, 800), (t.displayedName, t.volume36, t.transpo, t.enclosure, t.swellBoxModel, t.tremulantModel, t.tremulantID, t.truncationMode, t.reverbTail))
+        Assert.Equal("Orgue Sainte-Cécile", f.TextBoxOrganName.Text)
         Assert.Equal(7, depth)
         Assert.Equal(depth, f.stopTremulantAmp(2, 6))
         Assert.Equal("5", f.TextBoxNbTotalStops.Text)
@@ -230,5 +241,31 @@ Public Class SettingsTests
         Assert.True(paths.Button_closeForm2.Enabled)
         paths.Button_closeForm2.PerformClick()
         Assert.False(paths.Visible)
+    End Sub
+
+    ''' <summary>Help > paths, another CustomOrganDefinitions folder, close.</summary>
+    Private Shared Sub ChooseCustomFolder(f As FormMain, dir As String)
+        f.WhereAreYourPathsToolStripMenuItem.PerformClick()
+        Dim paths = Pelbetra.My.MyProject.Forms.FormPaths
+        Answer(Folder(paths.FolderBrowser1, dir))
+        paths.ButtonSearch_Custom.PerformClick()
+        paths.Button_closeForm2.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub CustomFolderChosenInPathsIsWhereSaveOdfWrites()
+        Dim f = StAnne()
+        Dim other = Path.Combine(TempDir, "other", "CustomOrganDefinitions")
+        Directory.CreateDirectory(other)
+        Try
+            ChooseCustomFolder(f, other)
+            ClickStop(f, 1)
+            f.Button_create_ODF.PerformClick()
+            Answer()
+            f.Button_Save_ODF.PerformClick()
+            Assert.Single(Directory.GetFiles(other))
+        Finally
+            ChooseCustomFolder(f, CustomFolder)
+        End Try
     End Sub
 End Class
