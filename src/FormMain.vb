@@ -325,12 +325,6 @@ Partial Public Class FormMain
     Public ODF_Name
 
     ''' <summary>
-    ''' An unassigned enum field holds 0, which is RichTextBoxStreamType.RichText. Loading a file
-    ''' that is not RTF with that type throws ArgumentException.
-    ''' </summary>
-    Public filetype As RichTextBoxStreamType
-
-    ''' <summary>
     ''' Manual indexes run 0 to 4 with no gaps, so they can index five-element per-manual arrays
     ''' directly. Renumbering one changes which slot every such array uses for that manual.
     ''' </summary>
