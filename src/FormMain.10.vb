@@ -330,10 +330,11 @@ Partial Public Class FormMain
             keyname = "releaseFolder"
             default_value = ""
             Rank(j2Int).NormalReleaseFolder = read_inifile.read_ini(filePath, section, keyname, default_value)
-            ' The separate-release flags are only ever set to "Y" here. A rank with an empty
-            ' folder keeps whatever flag it already had.
+            ' A separate-release flag is "Y" when its folder is given and "N" when it is empty.
             If Rank(j2Int).NormalReleaseFolder <> "" Then
                 Rank(j2Int).withSeparateNormalRelease = "Y"
+            Else
+                Rank(j2Int).withSeparateNormalRelease = "N"
             End If
             ' default_value is still "" from the release folder read, so a missing medium or short
             ' folder or duration comes back empty.
@@ -344,6 +345,8 @@ Partial Public Class FormMain
                 Rank(j2Int).withSeparateMediumRelease = "Y"
                 keyname = "mediumDuration"
                 Rank(j2Int).mediumDuration = read_inifile.read_ini(filePath, section, keyname, default_value)
+            Else
+                Rank(j2Int).withSeparateMediumRelease = "N"
             End If
 
             keyname = "shortReleaseFolder"
@@ -352,6 +355,8 @@ Partial Public Class FormMain
                 Rank(j2Int).withSeparateShortRelease = "Y"
                 keyname = "shortDuration"
                 Rank(j2Int).shortDuration = read_inifile.read_ini(filePath, section, keyname, default_value)
+            Else
+                Rank(j2Int).withSeparateShortRelease = "N"
             End If
 
         Next
@@ -460,8 +465,11 @@ Partial Public Class FormMain
         section = "COUPLERS"
         default_value = "N"
         keyname = "c01"
-        ' Coupler boxes are only ever checked here. An "N" or a missing key leaves a box that was
-        ' already checked as it is.
+        ' Every coupler box is cleared first, so only the couplers this file sets with "Y" stay
+        ' checked.
+        For Each box As CheckBox In PanelCouplers.Controls.OfType(Of CheckBox)()
+            box.Checked = False
+        Next
         If read_inifile.read_ini(filePath, section, keyname, default_value).toupper = "Y" Then
             CheckBoxCoupler01.Checked = True
         End If

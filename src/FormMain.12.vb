@@ -135,10 +135,13 @@ Partial Public Class FormMain
 
     ' Fonction provisoire de gestion du Tremulant
     Private Sub CheckBox_tremulant_CheckedChanged(sender As Object, e As EventArgs)
-        stopRank(CInt(activeManual), CInt(activeRank)).tremulantID = manual(activeManual).tremID
-        LabelTremulant.Text = manual(activeManual).tremID.ToString
-        stopRank(CInt(activeManual), CInt(activeRank)).tremulantID = 0
-        LabelTremulant.Text = ""
+        If sender.Checked Then
+            stopRank(CInt(activeManual), CInt(activeRank)).tremulantID = manual(activeManual).tremID
+            LabelTremulant.Text = manual(activeManual).tremID.ToString
+        Else
+            stopRank(CInt(activeManual), CInt(activeRank)).tremulantID = 0
+            LabelTremulant.Text = ""
+        End If
     End Sub
 
     ' ================================================================================
@@ -417,9 +420,9 @@ Partial Public Class FormMain
         PictureBoxBkGrnd5.BorderStyle = BorderStyle.Fixed3D
         customImage.required = "001154"
         customImage.folder = "background_Images/"
-        ' Keeps the image name already set unless it is still the style-1 default, so an earlier
-        ' choice survives switching to style 6.
-        If customImage.name = "SeamlessBackgrounds-WoodPanelling-HorizontalGrain-001.png" Then customImage.name = "Orgue St-Louis Invalides 1016-680.jpg"
+        ' Keeps the image name only when it is the name of the image file the user chose, so that
+        ' choice survives switching to style 6; a stock name of styles 1 to 5 gives way.
+        If customImage.name <> Path.GetFileName(customImage.file) Then customImage.name = "Orgue St-Louis Invalides 1016-680.jpg"
         backImgObj = PictureBoxBkGrnd6
     End Sub
 

@@ -227,18 +227,20 @@ Partial Public Class FormMain
         End If
     End Sub
     ''' <summary>
-    ''' Text that parses to 0, such as "" or "abc", stores nothing, so clearing the box leaves the
-    ''' rank's last valid duration in place. Rank(activeRank) needs activeRank to already hold a
-    ''' valid index.
+    ''' Text that parses to 0 or to 2000 and more, such as "", "abc" or "25000", empties the rank's
+    ''' duration, so the rank holds what the box shows. Rank(activeRank) needs activeRank to
+    ''' already hold a valid index.
     ''' </summary>
     Private Sub TextBoxMediumDuration_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxMediumDuration.TextChanged
         Dim i As Integer = CInt((Val(TextBoxMediumDuration.Text)))
         ' The ceiling reuses manualBasicCode (2000), so a stored value is 1 to 1999, the same
         ' range the Leave handler keeps. The value is stored on every keystroke. Typing "1500"
-        ' stores 1, 15, 150 and then 1500. Typing "25000" stores up to 250, skips 2500 and 25000,
-        ' and the rank keeps 250 even after Leave clears the box.
+        ' stores 1, 15, 150 and then 1500. Typing "25000" stores up to 250, then empties it at
+        ' 2500, as Leave empties the box.
         If i > 0 And i < manualBasicCode Then
             Rank(activeRank).mediumDuration = CStr(i)
+        Else
+            Rank(activeRank).mediumDuration = ""
         End If
     End Sub
     Private Sub TextBoxShortDuration_Leave(sender As Object, e As System.EventArgs) Handles TextBoxShortDuration.Leave
@@ -256,6 +258,8 @@ Partial Public Class FormMain
         Dim i As Integer = CInt((Val(TextBoxShortDuration.Text)))
         If i > 0 And i < manualBasicCode Then
             Rank(activeRank).shortDuration = CStr(i)
+        Else
+            Rank(activeRank).shortDuration = ""
         End If
     End Sub
     Private Sub CheckBoxEnclosurePage_CheckedChanged(sender As Object, ByVal e As System.EventArgs) Handles CheckBoxEnclosurePage.CheckedChanged

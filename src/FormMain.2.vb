@@ -551,7 +551,7 @@ Partial Public Class FormMain
         Button_Edit_ODF.BackColor = Color.IndianRed
         Button_Edit_ODF.Refresh()
         Button_Save_ODF.BackColor = Color.IndianRed
-        Button_Edit_ODF.Refresh()
+        Button_Save_ODF.Refresh()
 
         ' rankID starts at 1 for this build. It is set back to 1 again before the stop-rank and
         ' stop lists.

@@ -17,11 +17,11 @@ Partial Public Class FormMain
         FormODF.RTB.Text += vbLf & "<UniqueOrganID>" & uniqueID & "</UniqueOrganID>"
 
         ' Only Name gets the fixed suffix; ShortName and the definition file name take the organ
-        ' name text alone.
-        FormODF.RTB.Text += vbLf & "<Name>" & TextBoxOrganName.Text & " [Make Your Custom Organ]</Name>"
-        FormODF.RTB.Text += vbLf & "<ShortName>" & TextBoxOrganName.Text & "</ShortName>"
+        ' name text alone, escaped for XML (an "&" or "<" in the name stays text).
+        FormODF.RTB.Text += vbLf & "<Name>" & Security.SecurityElement.Escape(TextBoxOrganName.Text) & " [Make Your Custom Organ]</Name>"
+        FormODF.RTB.Text += vbLf & "<ShortName>" & Security.SecurityElement.Escape(TextBoxOrganName.Text) & "</ShortName>"
 
-        FormODF.RTB.Text += vbLf & "<OrganDefinitionFilenameExcludingExtension>" & TextBoxOrganName.Text & "</OrganDefinitionFilenameExcludingExtension>"
+        FormODF.RTB.Text += vbLf & "<OrganDefinitionFilenameExcludingExtension>" & Security.SecurityElement.Escape(TextBoxOrganName.Text) & "</OrganDefinitionFilenameExcludingExtension>"
 
         FormODF.RTB.Text += vbLf & "<CurrentHauptwerkVersion>4</CurrentHauptwerkVersion>"
         FormODF.RTB.Text += vbLf & "<SampleRateCode>2</SampleRateCode>"

@@ -9,7 +9,7 @@ Partial Public Class FormMain
 
         ' With a count of 3 and a displayed name of "Open 8", this is "3 Open 8", and the Name
         ' becomes the upper-cased manual name, then "- 3 Open 8".
-        Dim tempString = count & " " & structures.stopRank(idxman, idxstop).displayedName
+        Dim tempString = count & " " & Security.SecurityElement.Escape(structures.stopRank(idxman, idxstop).displayedName)
         ' Rank is looked up by the stop index alone, while stopRank also uses the manual index, so
         ' the same idxstop on two manuals reaches the same Rank entry.
         Dim iRank As Integer = idxstop ' Which rank are we working with?

@@ -12,7 +12,7 @@ Partial Public Class FormMain
         FormODF.RTB.Text = FormODF.RTB.Text & vbLf
         'write a rankstoprank
         FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<stoprank>"
-        FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<Name>" & manual(idxman).name & "_" & stopRank(idxman, rank).displayedName & "</Name>"
+        FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<Name>" & manual(idxman).name & "_" & Security.SecurityElement.Escape(stopRank(idxman, rank).displayedName) & "</Name>"
 
         FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<StopCode>" & stopCode & "</StopCode>"
         FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<RankTypeCode>1</RankTypeCode>"
@@ -56,11 +56,11 @@ Partial Public Class FormMain
             FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<stop>"
             FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<StopCode>" & stopCode & "</StopCode>"
             ' The code prefix makes Name unique even when two stops share a displayed name.
-            FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<Name>" & stopCode & "_" & .displayedName & "</Name>"
-            FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<DisplayName>" & .displayedName & "</DisplayName>"
+            FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<Name>" & stopCode & "_" & Security.SecurityElement.Escape(.displayedName) & "</Name>"
+            FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<DisplayName>" & Security.SecurityElement.Escape(.displayedName) & "</DisplayName>"
             FormODF.RTB.Text = FormODF.RTB.Text & vbLf & My.Resources.r90_stop
             FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<CustomDisplay1_DisplayPageID>1</CustomDisplay1_DisplayPageID>"
-            FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<CustomDisplay1_Text>" & .displayedName & "</CustomDisplay1_Text>"
+            FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<CustomDisplay1_Text>" & Security.SecurityElement.Escape(.displayedName) & "</CustomDisplay1_Text>"
             FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<CustomDisplay1_ControlStyleID>" & .controlStyleID & "</CustomDisplay1_ControlStyleID>"
             FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<CustomDisplay1_PosPixels_X>" & .x & "</CustomDisplay1_PosPixels_X>"
             FormODF.RTB.Text = FormODF.RTB.Text & vbLf & "<CustomDisplay1_PosPixels_Y>" & .y & "</CustomDisplay1_PosPixels_Y>"

@@ -10,11 +10,11 @@ Partial Public Class FormMain
         ODF_Name = Trim(TextBoxOrganName.Text) + "-(" + uniqueID.ToString + ")" + ".CustomOrgan_Hauptwerk_xml"
         Dim path As String
         ' The folder dialog appears only when the stored folder does not exist. The chosen folder
-        ' is kept in ODF_Path for later saves.
+        ' is kept in ODF_Path for later saves; cancelling the dialog saves nothing.
         If My.Computer.FileSystem.DirectoryExists(ODF_Path) Then
 
         Else
-            FolderBrowserDialog1.ShowDialog()
+            If FolderBrowserDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             ODF_Path = FolderBrowserDialog1.SelectedPath
         End If
 

@@ -3,6 +3,8 @@ Public Class FormODF
     Dim searchPoint As Integer
     Dim startPoint As Integer
     Dim memoPoint As Integer
+    ' One font for every hit, rather than a new one on each click.
+    Dim hitFont As New Font("Verdana", 12, FontStyle.Bold)
 
     Private Sub Button_Save_ODF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Save_ODF.Click
         FormMain.Save_the_ODF()
@@ -38,10 +40,13 @@ Public Class FormODF
         If ButtonFind.Text = "CHERCHER" Or ButtonFind.Text = "SEARCH" Then
             startPoint = 1
             searchPoint = RTB.Find(searched, startPoint, RichTextBoxFinds.None)
-            With RTB
-                .SelectionFont = New Font("Verdana", 12, FontStyle.Bold)
-                .SelectionColor = Color.Red
-            End With
+            ' A tag that is not in the text (-1) leaves the user's selection as it is.
+            If searchPoint >= 0 Then
+                With RTB
+                    .SelectionFont = hitFont
+                    .SelectionColor = Color.Red
+                End With
+            End If
             RTB.ScrollToCaret()
             memoPoint = searchPoint
             startPoint = searchPoint + 1
@@ -72,7 +77,7 @@ Public Class FormODF
             ' Mono's Find leaves the selection where it was: the caret goes to the hit, as SEARCH does.
             If searchPoint > 0 Then RTB.SelectionStart = searchPoint
             With RTB
-                .SelectionFont = New Font("Verdana", 12, FontStyle.Bold)
+                .SelectionFont = hitFont
                 .SelectionColor = Color.Red
             End With
             RTB.ScrollToCaret()
@@ -87,7 +92,7 @@ Public Class FormODF
 
         searchPoint = RTB.Find(searched, startPoint, RichTextBoxFinds.None)
         With RTB
-            .SelectionFont = New Font("Verdana", 12, FontStyle.Bold)
+            .SelectionFont = hitFont
             .SelectionColor = Color.Red
         End With
         RTB.ScrollToCaret()

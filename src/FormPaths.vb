@@ -37,10 +37,11 @@ Public Class FormPaths
                 FileOpen(1, formeopeninginitial, OpenMode.Output)
                 Print(1, Label_Package.Text)
                 ' The green label and the preference are set only if the open and write succeed;
-                ' on failure the label keeps its earlier color.
+                ' on failure the label turns red, as for a wrong folder.
                 Label_Package.BackColor = Color.LightGreen
                 FormMain.prefSampleSetFolder = Label_Package.Text
             Catch
+                Label_Package.BackColor = Color.Red
             Finally
                 ' File number 1 is used by both handlers, so it is closed here before the next
                 ' FileOpen(1).
@@ -75,6 +76,7 @@ Public Class FormPaths
                 FormMain.ODF_Path = Label_custom.Text
 
             Catch
+                Label_custom.BackColor = Color.Red
             Finally
                 FileClose(1)
             End Try

@@ -211,17 +211,19 @@ Public Class ConsoleTests
     End Sub
 
     <Fact>
-    Public Sub ReleaseDurationsAreKeptWithin1To1999MsOnLeave()
+    Public Sub ReleaseDurationsAreKeptWithin1To1999MsOnLeaveAndTheRankHoldsWhatTheBoxShows()
         Dim f = Fresh()
         ClickStop(f, 1)
         Assert.Equal("400", f.TextBoxMediumDuration.Text)
         Assert.Equal("1500", Typed(f.TextBoxMediumDuration, "1500", "OnLeave"))
-        Assert.Equal("", Typed(f.TextBoxMediumDuration, "2500", "OnLeave"))
-        Assert.Equal("", Typed(f.TextBoxMediumDuration, "0", "OnLeave"))
         Assert.Equal("1500", structures.Rank(1).mediumDuration)
+        Assert.Equal("", Typed(f.TextBoxMediumDuration, "2500", "OnLeave"))
+        Assert.Equal("", structures.Rank(1).mediumDuration)
+        Assert.Equal("", Typed(f.TextBoxMediumDuration, "0", "OnLeave"))
         Assert.Equal("180", Typed(f.TextBoxShortDuration, "180", "OnLeave"))
-        Assert.Equal("", Typed(f.TextBoxShortDuration, "3000", "OnLeave"))
         Assert.Equal("180", structures.Rank(1).shortDuration)
+        Assert.Equal("", Typed(f.TextBoxShortDuration, "3000", "OnLeave"))
+        Assert.Equal("", structures.Rank(1).shortDuration)
     End Sub
 
     <Fact>

@@ -145,6 +145,10 @@ Public Class LayoutTests
         Assert.Equal(3, f.bkGroundStyle)
         Assert.Equal("SeamlessBackgrounds-WoodPanelling-HorizontalGrain-011.png", structures.customImage.name)
         Assert.Equal({BorderStyle.Fixed3D, BorderStyle.None}, {f.PictureBoxBkGrnd1.BorderStyle, f.PictureBoxBkGrnd3.BorderStyle})
+        ' A stock image's name gives way to style 6's own image.
+        Raise(f.PictureBoxBkGrnd6, "OnClick")
+        Assert.Equal(("background_Images/", "Orgue St-Louis Invalides 1016-680.jpg"), (structures.customImage.folder, structures.customImage.name))
+        Raise(f.PictureBoxBkGrnd3, "OnClick")
         Answer()
         f.MenuCustomImg.PerformClick()
         Assert.Equal(3, f.bkGroundStyle)

@@ -84,8 +84,12 @@ Public Class OdfTests
     <Fact>
     Public Sub CreateCustomOrganFromAShippedPatternShowsTheOdfAndEnablesEditAndSave()
         Dim f = WithPattern(Function(m) m.MenuOpenFenverexExtendedTemplate)
+        Dim name = f.TextBoxOrganName.Text
+        f.TextBoxOrganName.Text = "Orgue <Saint-Jean> & Cie"
         ClickStop(f, 1)
+        f.TextBoxDisplayedName.Text = "Flûte & Cor"
         f.Button_create_ODF.PerformClick()
+        f.TextBoxOrganName.Text = name
 
         Dim text = Odf().RTB.Text
         Assert.StartsWith("<?xml", text)
@@ -96,6 +100,15 @@ Public Class OdfTests
         Assert.True(f.Button_Edit_ODF.Enabled)
         Assert.True(f.Button_Save_ODF.Enabled)
         Assert.True(Odf().Button_Save_ODF.Enabled)
+        Dim doc As New XmlDocument
+        doc.LoadXml(text)
+        Assert.Equal({"Orgue <Saint-Jean> & Cie"}, Values(doc, "//_general/ShortName"))
+        Assert.Equal({"Flûte & Cor"}, Values(doc, "//stop/DisplayName"))
+
+        ' Great off: it is still written, and the progress bar has room for it.
+        f.CheckBox_Add_Great.Checked = False
+        f.Button_create_ODF.PerformClick()
+        Assert.EndsWith("</Hauptwerk>", Odf().RTB.Text)
     End Sub
 
     <Fact>
@@ -185,6 +198,14 @@ Public Class OdfTests
             Assert.Equal(Lines(built), Lines(File.ReadAllText(saved)))
             Call New XmlDocument().Load(saved)
             Assert.False(File.Exists(saved & "_back"))
+            ' The saved folder is gone: the folder dialog asks, and cancelling it saves nothing.
+            Dim gone = Path.Combine(CustomFolder, "gone")
+            f.ODF_Path = gone
+            Answer()
+            f.Button_Save_ODF.PerformClick()
+            Dim kept = f.ODF_Path
+            f.ODF_Path = CustomFolder
+            Assert.Equal(gone, kept)
 
             f.Button_Edit_ODF.PerformClick()
             Dim w = Odf()

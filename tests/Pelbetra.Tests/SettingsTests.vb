@@ -90,6 +90,13 @@ Public Class SettingsTests
         Assert.True(f.WoodLargeMenuItem.Checked)
         Assert.Equal(3, f.bkGroundStyle)
         Assert.StartsWith("PLEASE, CHECK YOUR ORGAN", Pelbetra.My.MyProject.Forms.FormODF.RTB.Text)
+
+        ' A second file for the same pattern, with no coupler on, leaves none checked.
+        Dim bare = Path.Combine(TempDir, "bare.COD")
+        File.WriteAllText(bare, String.Join(vbLf, "[PATTERN]", "RequiredPattern=STE-ANNE.pat", "[COUPLERS]", "c16=N", ""))
+        Answer(FileName(bare))
+        f.Menu_Load_Custom_Organ_Setting.PerformClick()
+        Assert.Empty(CheckedCouplers(f))
     End Sub
 
     <Fact>
