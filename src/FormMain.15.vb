@@ -182,15 +182,7 @@ Partial Public Class FormMain
         TextBoxNbTotalStops.Text = totalStopsCount
         init_rank_textes()
 
-        Dim couplerBoxes() As CheckBox = {CheckBoxCoupler01, CheckBoxCoupler02, CheckBoxCoupler03, CheckBoxCoupler04, _
-            CheckBoxCoupler05, CheckBoxCoupler06, CheckBoxCoupler07, CheckBoxCoupler08, CheckBoxCoupler09, _
-            CheckBoxCoupler10, CheckBoxCoupler11, CheckBoxCoupler12, CheckBoxCoupler13, CheckBoxCoupler14, _
-            CheckBoxCoupler15, CheckBoxCoupler16, CheckBoxCoupler17, CheckBoxCoupler18, CheckBoxCoupler19, _
-            CheckBoxCoupler20, CheckBoxCoupler21, CheckBoxCoupler22, CheckBoxCoupler23, CheckBoxCoupler24, _
-            CheckBoxCoupler25, CheckBoxCoupler26, CheckBoxCoupler27, CheckBoxCoupler28, CheckBoxCoupler29, _
-            CheckBoxCoupler30, CheckBoxCoupler31, CheckBoxCoupler32, CheckBoxCoupler33, CheckBoxCoupler34, _
-            CheckBoxCoupler35, CheckBoxCoupler36, CheckBoxCoupler37, CheckBoxCoupler38}
-        For Each box As CheckBox In couplerBoxes
+        For Each box As CheckBox In PanelCouplers.Controls.OfType(Of CheckBox)()
             box.Checked = False
         Next
         For i As Integer = 0 To structures.nbr_of_couplers
