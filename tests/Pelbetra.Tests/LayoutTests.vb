@@ -36,7 +36,7 @@ Public Class LayoutTests
         Return f
     End Function
 
-    ''' <summary>Every placed control as a rectangle, with the sizes FormMain.16.vb gives.</summary>
+    ''' <summary>Every placed control as a rectangle, with the sizes FormMain.Layout.vb gives.</summary>
     Private Function Placed(f As FormMain) As List(Of Rectangle)
         Dim s = structures.customButton(structures.knobSelectedStyle)
         Dim r As New List(Of Rectangle)
