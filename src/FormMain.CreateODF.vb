@@ -518,7 +518,7 @@ Partial Public Class FormMain
         pgmax += 1 ' Great: CREATE_ODF_ writes it whatever its checkbox says
         If CheckBox_Add_Swell.Checked = True Then pgmax += 1
         If CheckBox_Add_Positive.Checked = True Then pgmax += 1
-        If CheckBox_Add_Solo.Checked = True Then pgmax += 1
+        If CheckBox_Add_Choir.Checked = True Then pgmax += 1
         ' These 8 cover the single steps after the divisions in CREATE_ODF_: couplers, custom
         ' manual, control style, control ID 2, expression pedal block, labels, enclosures and
         ' tremulants. Value may never go above Maximum or the ProgressBar throws, so every
@@ -618,7 +618,7 @@ Partial Public Class FormMain
             System.Windows.Forms.Application.DoEvents()
 
         End If
-        If CheckBox_Add_Solo.Checked Then
+        If CheckBox_Add_Choir.Checked Then
             write_division(4, "CHOIR", "Choir", structures.console.kbdStyle, 80)
             ProgressBar.Value += 1
             System.Windows.Forms.Application.DoEvents()

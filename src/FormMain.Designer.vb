@@ -296,7 +296,7 @@ Partial Class FormMain
         Me.TextBoxKeySwell = New System.Windows.Forms.TextBox
         Me.CheckBox_Add_Positive = New System.Windows.Forms.CheckBox
         Me.TextBoxKeyPosit = New System.Windows.Forms.TextBox
-        Me.CheckBox_Add_Solo = New System.Windows.Forms.CheckBox
+        Me.CheckBox_Add_Choir = New System.Windows.Forms.CheckBox
         Me.TextBoxKeyChoir = New System.Windows.Forms.TextBox
         Me.Panel12 = New System.Windows.Forms.Panel
         Me.Label14 = New System.Windows.Forms.Label
@@ -2672,7 +2672,7 @@ Partial Class FormMain
         Me.PanelConsole.Controls.Add(Me.TextBoxKeySwell)
         Me.PanelConsole.Controls.Add(Me.CheckBox_Add_Positive)
         Me.PanelConsole.Controls.Add(Me.TextBoxKeyPosit)
-        Me.PanelConsole.Controls.Add(Me.CheckBox_Add_Solo)
+        Me.PanelConsole.Controls.Add(Me.CheckBox_Add_Choir)
         Me.PanelConsole.Controls.Add(Me.TextBoxKeyChoir)
         Me.PanelConsole.Location = New System.Drawing.Point(788, 98)
         Me.PanelConsole.Name = "PanelConsole"
@@ -2747,13 +2747,13 @@ Partial Class FormMain
         Me.TextBoxKeyPosit.Size = New System.Drawing.Size(40, 20)
         Me.TextBoxKeyPosit.TabIndex = 8
         '
-        'CheckBox_Add_Solo
+        'CheckBox_Add_Choir
         '
-        Me.CheckBox_Add_Solo.Location = New System.Drawing.Point(4, 120)
-        Me.CheckBox_Add_Solo.Name = "CheckBox_Add_Solo"
-        Me.CheckBox_Add_Solo.Size = New System.Drawing.Size(100, 20)
-        Me.CheckBox_Add_Solo.TabIndex = 9
-        Me.CheckBox_Add_Solo.Text = "Choir"
+        Me.CheckBox_Add_Choir.Location = New System.Drawing.Point(4, 120)
+        Me.CheckBox_Add_Choir.Name = "CheckBox_Add_Choir"
+        Me.CheckBox_Add_Choir.Size = New System.Drawing.Size(100, 20)
+        Me.CheckBox_Add_Choir.TabIndex = 9
+        Me.CheckBox_Add_Choir.Text = "Choir"
         '
         'TextBoxKeyChoir
         '

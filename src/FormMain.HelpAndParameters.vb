@@ -330,26 +330,26 @@ Partial Public Class FormMain
         console.generalsPosX = CInt(Val(TextBoxGenX.Text))
     End Sub
     Private Sub TextBoxGenY_Leave(sender As Object, e As System.EventArgs) Handles TextBoxGenY.Leave
-        Dim gx As Double
+        Dim gy As Double
 
-        gx = Val(TextBoxGenY.Text)
+        gy = Val(TextBoxGenY.Text)
         ' Only the upper bound is enforced, and negative input passes unchanged. With screenH =
         ' 768 the limit is 728, so an entry of 800 becomes 728 in both the box and
         ' console.generalsPosY. screenH must be set before this box is used, because 0 would make
         ' the limit -40.
-        If gx > CInt(screenH - 40) Then
+        If gy > CInt(screenH - 40) Then
             console.generalsPosY = CInt(screenH - 40)
             TextBoxGenY.Text = CStr(CInt(screenH - 40))
         End If
     End Sub
     Private Sub TextBoxGenY_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxGenY.TextChanged
-        Dim gx As Double
+        Dim gy As Double
 
-        gx = Val(TextBoxGenY.Text)
+        gy = Val(TextBoxGenY.Text)
         ' Strictly below screenH - 40, so while typing, a value at or above the limit is not
         ' stored. The Leave handler then clamps it. Writing the clamped text in Leave raises this
         ' event again, but that value is not below the limit, so nothing is stored a second time.
-        If gx < CInt(screenH - 40) Then
+        If gy < CInt(screenH - 40) Then
             console.generalsPosY = CInt(Val(TextBoxGenY.Text))
         End If
     End Sub

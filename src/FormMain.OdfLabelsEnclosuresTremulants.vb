@@ -5,7 +5,7 @@ Partial Public Class FormMain
 
     ''' <summary>
     ''' Writes one display label per ticked division, in a fixed order: Pedal, Great, Swell,
-    ''' Positive, Solo. Each checkbox reads a fixed manual index from 0 to 4, so that index order
+    ''' Positive, Choir. Each checkbox reads a fixed manual index from 0 to 4, so that index order
     ''' has to match how the manual array is filled.
     ''' </summary>
     Private Sub write_labels()
@@ -76,7 +76,7 @@ Partial Public Class FormMain
             FormODF.RTB.Text &= vbLf & "</customdisplaylabel>"
         End If
         ' This checkbox writes the label named CHOIR and takes its position from manual(4).
-        If CheckBox_Add_Solo.Checked = True Then
+        If CheckBox_Add_Choir.Checked = True Then
             FormODF.RTB.Text &= vbLf & "--"
             FormODF.RTB.Text &= vbLf & "<customdisplaylabel>"
             FormODF.RTB.Text &= vbLf & "<Name>CHOIR</Name>"

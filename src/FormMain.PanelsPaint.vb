@@ -18,7 +18,7 @@ Partial Public Class FormMain
         CheckBox_Add_Great.Checked = manual(1).is_Actived
         CheckBox_Add_Swell.Checked = manual(2).is_Actived
         CheckBox_Add_Positive.Checked = manual(3).is_Actived
-        CheckBox_Add_Solo.Checked = manual(4).is_Actived
+        CheckBox_Add_Choir.Checked = manual(4).is_Actived
         ' With Option Strict Off the key count is converted to text implicitly. Setting a
         ' different Text raises TextChanged on the box.
         TextBoxKeyPedal.Text = manual(0).numberOfKeys

@@ -4,7 +4,7 @@ Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
 
     Public Sub Save_the_ODF()
-        Dim ODF_Path2 As String = ""
+        Dim renamedNotice As String = ""
         ' The name is the trimmed organ name plus uniqueID in brackets, followed by the extension.
         ' For example, " Aria " with uniqueID 42 gives "Aria-(42)" followed by the extension.
         ODF_Name = Trim(TextBoxOrganName.Text) + "-(" + uniqueID.ToString + ")" + ".CustomOrgan_Hauptwerk_xml"
@@ -38,13 +38,13 @@ Partial Public Class FormMain
             ' The three language checks are independent, so if several flags are true, the English
             ' text is the one kept.
             If structures.French = True Then
-                ODF_Path2 = "Votre ODF précedent : " & ODF_Name & " a été renommé : " & path & "_back" & vbCrLf
+                renamedNotice = "Votre ODF précedent : " & ODF_Name & " a été renommé : " & path & "_back" & vbCrLf
             End If
             If structures.Italian = True Then
-                ODF_Path2 = "il vostro ODF precedente : " & ODF_Name & " è stato rinominato : " & path & "_back" & vbCrLf
+                renamedNotice = "il vostro ODF precedente : " & ODF_Name & " è stato rinominato : " & path & "_back" & vbCrLf
             End If
             If structures.English = True Then
-                ODF_Path2 = "Previous ODF : " & ODF_Name & " has been renamed : " & path & "_back" & vbCrLf
+                renamedNotice = "Previous ODF : " & ODF_Name & " has been renamed : " & path & "_back" & vbCrLf
             End If
         End If
         ' These checks only warn; the save still goes ahead with whatever text is there.
@@ -89,13 +89,13 @@ Partial Public Class FormMain
         Button_Save_ODF.BackColor = Color.ForestGreen
         ' Each language flag that is true shows its own message box.
         If structures.French = True Then
-            MsgBox(ODF_Path2 + "Votre ODF a été sauvegardé comme : " + vbCrLf + path + vbCrLf + "Taille du fichier ODF = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lignes de code XML.")
+            MsgBox(renamedNotice + "Votre ODF a été sauvegardé comme : " + vbCrLf + path + vbCrLf + "Taille du fichier ODF = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lignes de code XML.")
         End If
         If structures.Italian = True Then
-            MsgBox(ODF_Path2 + "il vostro ODF è stato salvato come : " + vbCrLf + path + vbCrLf + "Dimensione del file ODF = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lignes de code XML.")
+            MsgBox(renamedNotice + "il vostro ODF è stato salvato come : " + vbCrLf + path + vbCrLf + "Dimensione del file ODF = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lignes de code XML.")
         End If
         If structures.English = True Then
-            MsgBox(ODF_Path2 + "Your ODF has been saved as : " + vbCrLf + path + vbCrLf + "ODF length = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lines of XML code.")
+            MsgBox(renamedNotice + "Your ODF has been saved as : " + vbCrLf + path + vbCrLf + "ODF length = " + nbrCharSaved.ToString + vbCrLf & FormODF.RTB.Lines.Count & " lines of XML code.")
         End If
     End Sub
 
@@ -208,18 +208,18 @@ Partial Public Class FormMain
     End Sub
 
 
-    Private Sub CheckBox_Add_Choir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Solo.CheckedChanged
-        ' The choir division is driven by CheckBox_Add_Solo and stored in manual(4).
-        If CheckBox_Add_Solo.Checked Then
+    Private Sub CheckBox_Add_Choir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Choir.CheckedChanged
+        ' The choir division is driven by CheckBox_Add_Choir and stored in manual(4).
+        If CheckBox_Add_Choir.Checked Then
             structures.manual(4).is_Actived = True
-            CheckBox_Add_Solo.BackColor = Color.DarkMagenta
+            CheckBox_Add_Choir.BackColor = Color.DarkMagenta
             RadioButtonChoir.Enabled = True
         Else
             structures.manual(4).is_Actived = False
-            CheckBox_Add_Solo.BackColor = Color.Plum
+            CheckBox_Add_Choir.BackColor = Color.Plum
             RadioButtonChoir.Enabled = False
         End If
-        TextBoxKeyChoir.BackColor = CheckBox_Add_Solo.BackColor
+        TextBoxKeyChoir.BackColor = CheckBox_Add_Choir.BackColor
         CheckBoxCoupler22.Enabled = structures.manual(4).is_Actived And structures.manual(1).is_Actived
         CheckBoxCoupler23.Enabled = structures.manual(4).is_Actived And structures.manual(1).is_Actived
         CheckBoxCoupler24.Enabled = structures.manual(4).is_Actived And structures.manual(1).is_Actived
@@ -398,13 +398,13 @@ Partial Public Class FormMain
         FormODF.Show()
     End Sub
 
-    Private Sub TextBoxSampleFolder_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxSampleSet.TextChanged
+    Private Sub TextBoxSampleSet_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxSampleSet.TextChanged
         ' The sample set is stored per rank, not per manual and rank. The value is taken from
         ' TextBoxSampleSet, and non-numeric text becomes 0.
         structures.Rank(activeRank).sampleSet = Val(TextBoxSampleSet.Text)
     End Sub
 
-    Private Sub CheckBoxRelease_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxMediumRelease.CheckedChanged
+    Private Sub CheckBoxMediumRelease_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxMediumRelease.CheckedChanged
         If CheckBoxMediumRelease.Checked Then
             ' The flag is stored as the string "Y" or "N", not as a Boolean.
             structures.Rank(activeRank).withSeparateMediumRelease = "Y"

@@ -134,11 +134,11 @@ Partial Public Class FormMain
     Private Sub CreateIniFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CreateIniFileToolStripMenuItem.Click
         ' A new pattern numbers its sets from [required01] (Load_Required_Infos) and its ranks from
         ' [RANK_00] (Load_Ranks_Infos_from_PAT_file).
-        If Not Form4.Visible Then
+        If Not FormPattern.Visible Then
             iSetCounter = 1
             iRankCounter = 0
         End If
-        Form4.Show()
+        FormPattern.Show()
     End Sub
 
     Private Sub AboutFENVEREXToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutFENVEREXToolStripMenuItem.Click

@@ -113,9 +113,9 @@ Partial Public Class FormMain
 
         ' Coupler boxes 22 to 24 (choir and great) follow both options and are re-evaluated on
         ' every paint.
-        CheckBoxCoupler22.Enabled = CheckBox_Add_Solo.Checked And CheckBox_Add_Great.Checked
-        CheckBoxCoupler23.Enabled = CheckBox_Add_Solo.Checked And CheckBox_Add_Great.Checked
-        CheckBoxCoupler24.Enabled = CheckBox_Add_Solo.Checked And CheckBox_Add_Great.Checked
+        CheckBoxCoupler22.Enabled = CheckBox_Add_Choir.Checked And CheckBox_Add_Great.Checked
+        CheckBoxCoupler23.Enabled = CheckBox_Add_Choir.Checked And CheckBox_Add_Great.Checked
+        CheckBoxCoupler24.Enabled = CheckBox_Add_Choir.Checked And CheckBox_Add_Great.Checked
 
     End Sub
 

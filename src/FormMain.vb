@@ -80,7 +80,7 @@ Partial Public Class FormMain
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents CheckBoxMediumRelease As System.Windows.Forms.CheckBox
     Friend WithEvents TextBoxKeyChoir As System.Windows.Forms.TextBox
-    Friend WithEvents CheckBox_Add_Solo As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Add_Choir As System.Windows.Forms.CheckBox
     Friend WithEvents RadioButtonChoir As System.Windows.Forms.RadioButton
     Friend WithEvents Panel10 As System.Windows.Forms.Panel
     Friend WithEvents RadioButtonTranspo0 As System.Windows.Forms.RadioButton

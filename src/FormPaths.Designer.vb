@@ -29,7 +29,7 @@ Partial Class FormPaths
         Me.LabelPathLoc02 = New System.Windows.Forms.Label
         Me.ButtonSearch_Custom = New System.Windows.Forms.Button
         Me.Label_custom = New System.Windows.Forms.Label
-        Me.Button_closeForm2 = New System.Windows.Forms.Button
+        Me.Button_closeFormPaths = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'labelPathLoc01
@@ -86,22 +86,22 @@ Partial Class FormPaths
         Me.Label_custom.Size = New System.Drawing.Size(480, 73)
         Me.Label_custom.TabIndex = 5
         '
-        'Button_closeForm2
+        'Button_closeFormPaths
         '
-        Me.Button_closeForm2.BackColor = System.Drawing.Color.IndianRed
-        Me.Button_closeForm2.Location = New System.Drawing.Point(320, 268)
-        Me.Button_closeForm2.Name = "Button_closeForm2"
-        Me.Button_closeForm2.Size = New System.Drawing.Size(190, 22)
-        Me.Button_closeForm2.TabIndex = 6
-        Me.Button_closeForm2.Text = "Don't Close the Window"
-        Me.Button_closeForm2.UseVisualStyleBackColor = False
+        Me.Button_closeFormPaths.BackColor = System.Drawing.Color.IndianRed
+        Me.Button_closeFormPaths.Location = New System.Drawing.Point(320, 268)
+        Me.Button_closeFormPaths.Name = "Button_closeFormPaths"
+        Me.Button_closeFormPaths.Size = New System.Drawing.Size(190, 22)
+        Me.Button_closeFormPaths.TabIndex = 6
+        Me.Button_closeFormPaths.Text = "Don't Close the Window"
+        Me.Button_closeFormPaths.UseVisualStyleBackColor = False
         '
         'FormPaths
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(532, 291)
-        Me.Controls.Add(Me.Button_closeForm2)
+        Me.Controls.Add(Me.Button_closeFormPaths)
         Me.Controls.Add(Me.Label_custom)
         Me.Controls.Add(Me.ButtonSearch_Custom)
         Me.Controls.Add(Me.LabelPathLoc02)
@@ -120,6 +120,6 @@ Partial Class FormPaths
     Friend WithEvents LabelPathLoc02 As System.Windows.Forms.Label
     Friend WithEvents ButtonSearch_Custom As System.Windows.Forms.Button
     Friend WithEvents Label_custom As System.Windows.Forms.Label
-    Friend WithEvents Button_closeForm2 As System.Windows.Forms.Button
+    Friend WithEvents Button_closeFormPaths As System.Windows.Forms.Button
 
 End Class

@@ -7,14 +7,14 @@ Public Class FormPaths
     ''' Runs on every activation, so the close button is recomputed from the label colors each time
     ''' the form gets focus.
     ''' </summary>
-    Private Sub Form2_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FormPaths_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If structures.French = True Then
             labelPathLoc01.Text = "FENVEREX a besoin de savoir ou se trouve votre répertoire OrganInstallationPackages"
             LabelPathLoc02.Text = "FENVEREX a besoin de savoir ou se trouve votre répertoire CustomOrganDefinitions"
             ButtonSearch_Package.Text = "Chercher OrganInstallationPackage"
             ButtonSearch_Custom.Text = "Chercher CustomOrganDefinitions"
         End If
-        test_close_Form2()
+        test_close_FormPaths()
     End Sub
 
     Private Sub ButtonSearch_Package_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSearch_Package.Click
@@ -29,12 +29,12 @@ Public Class FormPaths
         ' any folder whose name merely ends with that text.
         If Strings.Right(Label_Package.Text, Len("OrganInstallationPackages")).ToUpper = "OrganInstallationPackages".ToUpper Then
             'we create a file in app.path  -                   with the Path
-            Dim formeopeninginitial As String
+            Dim pathFile As String
             ' Output mode replaces whatever path the file held before.
-            formeopeninginitial = Application.StartupPath & "\data\package_path.txt"
+            pathFile = Application.StartupPath & "\data\package_path.txt"
 
             Try
-                FileOpen(1, formeopeninginitial, OpenMode.Output)
+                FileOpen(1, pathFile, OpenMode.Output)
                 Print(1, Label_Package.Text)
                 ' The green label and the preference are set only if the open and write succeed;
                 ' on failure the label turns red, as for a wrong folder.
@@ -50,7 +50,7 @@ Public Class FormPaths
         Else
             Label_Package.BackColor = Color.Red
         End If
-        test_close_Form2()
+        test_close_FormPaths()
     End Sub
 
     Private Sub ButtonSearch_Custom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSearch_Custom.Click
@@ -65,11 +65,11 @@ Public Class FormPaths
         If Strings.Right(Label_custom.Text, Len("CustomOrganDefinitions")).ToUpper = "CustomOrganDefinitions".ToUpper Then
 
             'we create a file in app.path  -                   with the Path
-            Dim formeopeninginitial As String
-            formeopeninginitial = Application.StartupPath & "\data\custom_path.txt"
+            Dim pathFile As String
+            pathFile = Application.StartupPath & "\data\custom_path.txt"
 
             Try
-                FileOpen(1, formeopeninginitial, OpenMode.Output)
+                FileOpen(1, pathFile, OpenMode.Output)
                 Print(1, Label_custom.Text)
                 Label_custom.BackColor = Color.LightGreen
                 FormMain.prefCustomOrganFolder = Label_custom.Text
@@ -84,28 +84,28 @@ Public Class FormPaths
         Else
             Label_custom.BackColor = Color.Red
         End If
-        test_close_Form2()
+        test_close_FormPaths()
     End Sub
-    Sub test_close_Form2()
+    Sub test_close_FormPaths()
         ' The label colors are the only record of a valid choice; closing is enabled only when
         ' both are green.
         If Label_Package.BackColor = Color.LightGreen And Label_custom.BackColor = Color.LightGreen Then ' we can close.
-            Button_closeForm2.BackColor = Color.LightGreen
+            Button_closeFormPaths.BackColor = Color.LightGreen
             ' With no language flag set the text stays as it was; if several are set, the last
             ' assignment wins.
-            If structures.French Then Button_closeForm2.Text = "OK vous pouvez quitter"
-            If structures.Italian Then Button_closeForm2.Text = "Ora si può chiudere"
-            If structures.English Then Button_closeForm2.Text = "Now you can close"
-            Button_closeForm2.Enabled = True
+            If structures.French Then Button_closeFormPaths.Text = "OK vous pouvez quitter"
+            If structures.Italian Then Button_closeFormPaths.Text = "Ora si può chiudere"
+            If structures.English Then Button_closeFormPaths.Text = "Now you can close"
+            Button_closeFormPaths.Enabled = True
         Else
-            Button_closeForm2.BackColor = Color.IndianRed
-            If structures.French Then Button_closeForm2.Text = "Restez, ce n'est pas OK"
-            If structures.Italian Then Button_closeForm2.Text = "Non chiudere"
-            If structures.English Then Button_closeForm2.Text = "Don't close"
-            Button_closeForm2.Enabled = False
+            Button_closeFormPaths.BackColor = Color.IndianRed
+            If structures.French Then Button_closeFormPaths.Text = "Restez, ce n'est pas OK"
+            If structures.Italian Then Button_closeFormPaths.Text = "Non chiudere"
+            If structures.English Then Button_closeFormPaths.Text = "Don't close"
+            Button_closeFormPaths.Enabled = False
         End If
     End Sub
-    Private Sub Button_closeForm2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_closeForm2.Click
+    Private Sub Button_closeForm2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_closeFormPaths.Click
         Me.Close()
     End Sub
 End Class

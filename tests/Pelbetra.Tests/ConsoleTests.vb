@@ -47,7 +47,7 @@ Public Class ConsoleTests
         Assert.Equal("1111110", enabled())
         f.CheckBox_Add_Positive.Checked = False
         Assert.Equal("1111000", enabled())
-        f.CheckBox_Add_Solo.Checked = True
+        f.CheckBox_Add_Choir.Checked = True
         Assert.Equal("1111001", enabled())
         f.CheckBox_Add_Great.Checked = False
         Assert.Equal("1001000", enabled())
@@ -77,7 +77,7 @@ Public Class ConsoleTests
     Public Sub GreatAndChoirCouplersStayOffWhileGreatIsOffWhateverChangedLast()
         Dim f = Fresh()
         f.CheckBox_Add_Great.Checked = False
-        f.CheckBox_Add_Solo.Checked = True
+        f.CheckBox_Add_Choir.Checked = True
         Assert.False(f.CheckBoxCoupler22.Enabled)
         Assert.False(f.CheckBoxCoupler24.Enabled)
         f.CheckBox_Add_Great.Checked = True

@@ -37,7 +37,7 @@ Public Class OdfTests
             f.CheckBox_Add_Pedal.Checked = True
             f.CheckBox_Add_Swell.Checked = True
             f.CheckBox_Add_Positive.Checked = True
-            f.CheckBox_Add_Solo.Checked = True
+            f.CheckBox_Add_Choir.Checked = True
             For Each n In {f.NumericPedal, f.NumericGreat, f.NumericSwell, f.NumericPositive, f.NumericChoir}
                 n.Value = 2
             Next

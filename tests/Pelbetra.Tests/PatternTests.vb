@@ -108,33 +108,33 @@ Public Class PatternTests
     End Sub
 
     <Fact>
-    Public Sub PatternCreatedInForm4IsReadBackByTheLoader()
+    Public Sub PatternCreatedInThePatternWindowIsReadBackByTheLoader()
         Dim f = WithPattern(Function(m) m.MenuOpenDefaultTemplate)
         Dim set1154 = Path.Combine(Packages, "001154")
         Try
             f.CreateIniFileToolStripMenuItem.PerformClick()
-            Dim form4 = Pelbetra.My.MyProject.Forms.Form4
+            Dim patternForm = Pelbetra.My.MyProject.Forms.FormPattern
             Assert.Equal(1, f.iSetCounter)
             Assert.Equal(0, f.iRankCounter)
 
             Answer(Support.Folder(f.FolderBrowserSampleSet, set1154))
-            form4.ButtonSelectSampleSet.PerformClick()
-            Assert.Equal("1154", form4.TextBox_iPackageID.Text)
-            form4.TextBox_iName.Text = "Demo Pipe Organ"
-            form4.TextBox_iShortName.Text = "DemoOrgan"
-            form4.TextBox_iSupplierID.Text = "1154"
-            form4.TextBox_iSupplierName.Text = "Demo"
-            form4.TextBox_iVersion.Text = "1.0"
-            form4.Button_AddThisSet.PerformClick()
+            patternForm.ButtonSelectSampleSet.PerformClick()
+            Assert.Equal("1154", patternForm.TextBox_iPackageID.Text)
+            patternForm.TextBox_iName.Text = "Demo Pipe Organ"
+            patternForm.TextBox_iShortName.Text = "DemoOrgan"
+            patternForm.TextBox_iSupplierID.Text = "1154"
+            patternForm.TextBox_iSupplierName.Text = "Demo"
+            patternForm.TextBox_iVersion.Text = "1.0"
+            patternForm.Button_AddThisSet.PerformClick()
 
             For Each rankFolder In {"Flute8", "Montre8"}
                 Answer(Support.Folder(f.FolderBrowserSampleSet, Path.Combine(set1154, rankFolder)))
-                form4.Button_SelectRank.PerformClick()
-                Assert.Equal({"1154", rankFolder, rankFolder}, {form4.TextBox_iSampleSet.Text, form4.TextBox_iFolder.Text, form4.TextBox2.Text})
-                form4.Button_AddThisRank.PerformClick()
+                patternForm.Button_SelectRank.PerformClick()
+                Assert.Equal({"1154", rankFolder, rankFolder}, {patternForm.TextBox_iSampleSet.Text, patternForm.TextBox_iFolder.Text, patternForm.TextBox_iRankName.Text})
+                patternForm.Button_AddThisRank.PerformClick()
             Next
 
-            OpenPersonal("created.pat", form4.iniRTB.Text)
+            OpenPersonal("created.pat", patternForm.iniRTB.Text)
 
             Assert.Empty(Messages)
             Assert.Equal(1, f.requiredCount)
@@ -146,7 +146,7 @@ Public Class PatternTests
             Assert.Equal({"Montre8", "2"}, {structures.Rank(1).rankFolder, structures.Rank(1).rankNumber})
             Assert.Equal("Montre8", Box(f, 1).Text)
         Finally
-            Pelbetra.My.MyProject.Forms.Form4.Close()
+            Pelbetra.My.MyProject.Forms.FormPattern.Close()
         End Try
     End Sub
 End Class

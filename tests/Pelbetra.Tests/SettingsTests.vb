@@ -238,15 +238,15 @@ Public Class SettingsTests
 
         Assert.Equal(Color.Red, paths.Label_Package.BackColor)
         Assert.Equal(before, File.ReadAllText(packageFile))
-        Assert.Equal(Color.IndianRed, paths.Button_closeForm2.BackColor)
-        Assert.False(paths.Button_closeForm2.Enabled)
+        Assert.Equal(Color.IndianRed, paths.Button_closeFormPaths.BackColor)
+        Assert.False(paths.Button_closeFormPaths.Enabled)
 
         Answer(Folder(paths.FolderBrowser1, Packages))
         paths.ButtonSearch_Package.PerformClick()
         Assert.Equal(Color.LightGreen, paths.Label_Package.BackColor)
-        Assert.Equal(Color.LightGreen, paths.Button_closeForm2.BackColor)
-        Assert.True(paths.Button_closeForm2.Enabled)
-        paths.Button_closeForm2.PerformClick()
+        Assert.Equal(Color.LightGreen, paths.Button_closeFormPaths.BackColor)
+        Assert.True(paths.Button_closeFormPaths.Enabled)
+        paths.Button_closeFormPaths.PerformClick()
         Assert.False(paths.Visible)
     End Sub
 
@@ -256,7 +256,7 @@ Public Class SettingsTests
         Dim paths = Pelbetra.My.MyProject.Forms.FormPaths
         Answer(Folder(paths.FolderBrowser1, dir))
         paths.ButtonSearch_Custom.PerformClick()
-        paths.Button_closeForm2.PerformClick()
+        paths.Button_closeFormPaths.PerformClick()
     End Sub
 
     <Fact>

@@ -44,7 +44,7 @@ Module Support
                    Folder(paths.FolderBrowser1, Packages),
                    Sub(w) paths.ButtonSearch_Custom.PerformClick(),
                    Folder(paths.FolderBrowser1, CustomFolder),
-                   Sub(w) paths.Button_closeForm2.PerformClick())
+                   Sub(w) paths.Button_closeFormPaths.PerformClick())
             f.Show()
             Application.DoEvents()
             MenusAtStart = f.Menu_Options.Enabled Or f.Menu_Parameters.Enabled Or f.Menu_Tools.Enabled

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Form4
+Partial Class FormPattern
     Inherits System.Windows.Forms.Form
 
     'Form remplace la méthode Dispose pour nettoyer la liste des composants.
@@ -25,7 +25,7 @@ Partial Class Form4
         Me.PanelCOD = New System.Windows.Forms.Panel
         Me.iniRTB = New System.Windows.Forms.RichTextBox
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.TextBox2 = New System.Windows.Forms.TextBox
+        Me.TextBox_iRankName = New System.Windows.Forms.TextBox
         Me.TextBox_iFolder = New System.Windows.Forms.TextBox
         Me.TextBox_iSampleSet = New System.Windows.Forms.TextBox
         Me.Label22 = New System.Windows.Forms.Label
@@ -77,7 +77,7 @@ Partial Class Form4
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.TextBox2)
+        Me.GroupBox2.Controls.Add(Me.TextBox_iRankName)
         Me.GroupBox2.Controls.Add(Me.TextBox_iFolder)
         Me.GroupBox2.Controls.Add(Me.TextBox_iSampleSet)
         Me.GroupBox2.Controls.Add(Me.Label22)
@@ -93,12 +93,12 @@ Partial Class Form4
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "RANK"
         '
-        'TextBox2
+        'TextBox_iRankName
         '
-        Me.TextBox2.Location = New System.Drawing.Point(281, 54)
-        Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(148, 20)
-        Me.TextBox2.TabIndex = 22
+        Me.TextBox_iRankName.Location = New System.Drawing.Point(281, 54)
+        Me.TextBox_iRankName.Name = "TextBox_iRankName"
+        Me.TextBox_iRankName.Size = New System.Drawing.Size(148, 20)
+        Me.TextBox_iRankName.TabIndex = 22
         '
         'TextBox_iFolder
         '
@@ -312,13 +312,13 @@ Partial Class Form4
         Me.Label15.TabIndex = 1
         Me.Label15.Text = "Package ID"
         '
-        'Form4
+        'FormPattern
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1016, 336)
         Me.Controls.Add(Me.PanelCOD)
-        Me.Name = "Form4"
+        Me.Name = "FormPattern"
         Me.Text = "CREATE A PATTERN"
         Me.PanelCOD.ResumeLayout(False)
         Me.GroupBox2.ResumeLayout(False)
@@ -331,7 +331,7 @@ Partial Class Form4
     Friend WithEvents PanelCOD As System.Windows.Forms.Panel
     Friend WithEvents iniRTB As System.Windows.Forms.RichTextBox
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_iRankName As System.Windows.Forms.TextBox
     Friend WithEvents TextBox_iFolder As System.Windows.Forms.TextBox
     Friend WithEvents TextBox_iSampleSet As System.Windows.Forms.TextBox
     Friend WithEvents Label22 As System.Windows.Forms.Label

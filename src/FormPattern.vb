@@ -1,4 +1,4 @@
-Public Class Form4
+Public Class FormPattern
     Private Sub Button_AddThisSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_AddThisSet.Click
         ' Two-digit padding: counter 3 gives [required03]; from 100 the number widens to three
         ' digits.
@@ -31,7 +31,7 @@ Public Class Form4
         iniRTB.Text += "sampleSet=" + TextBox_iSampleSet.Text + vbLf
         iniRTB.Text += "sampleFolder=" + TextBox_iFolder.Text + vbLf
         iniRTB.Text += "rankNumber=" + CStr(FormMain.iRankCounter + 1) + vbLf
-        iniRTB.Text += "rankName=" + TextBox2.Text + vbLf
+        iniRTB.Text += "rankName=" + TextBox_iRankName.Text + vbLf
         iniRTB.Text += vbLf
         FormMain.iRankCounter += 1
     End Sub
@@ -79,7 +79,7 @@ Public Class Form4
                 FormMain.iFolder = folder
                 TextBox_iSampleSet.Text = CStr(Val(setDir.Name))
                 TextBox_iFolder.Text = folder
-                TextBox2.Text = rankDir.Name
+                TextBox_iRankName.Text = rankDir.Name
                 LabelRankNbr.Text = "Rank N° " & CStr(FormMain.iRankCounter + 1)
             End If
         End With
