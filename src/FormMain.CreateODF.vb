@@ -524,9 +524,8 @@ Partial Public Class FormMain
         ' tremulants. Value may never go above Maximum or the ProgressBar throws, so every
         ' increment added there needs a matching count here.
         pgmax += 1 : pgmax += 5 : pgmax += 2 ' custom display page X
-        ' Five manuals are assumed, so manual() must hold indices 0 to 4. Each stop is budgeted
-        ' three steps.
-        For i = 0 To 4 ' manual
+        ' Each stop is budgeted three steps.
+        For i = 0 To nbr_of_manuals - 1 ' manual
             pgmax += manual(i).numberOfStops * 3
         Next
         ProgressBar.Value = 0
@@ -593,7 +592,7 @@ Partial Public Class FormMain
 
         formODF.RTB.Text &= vbLf & "<ObjectList ObjectType = ""division"">"
         If CheckBox_Add_Pedal.Checked Then
-            write_division(0, "PEDAL", "PEDAL", structures.console.pedalStyle, 550)
+            write_division(Pedal, "PEDAL", "PEDAL", structures.console.pedalStyle, 550)
             ProgressBar.Value += 1
             System.Windows.Forms.Application.DoEvents()
 
@@ -601,25 +600,25 @@ Partial Public Class FormMain
 
         ' Great is written whatever the checkboxes say, so the file always has at least this
         ' division.
-        write_division(1, "GREAT", "Great", structures.console.kbdStyle, 240)
+        write_division(Great, "GREAT", "Great", structures.console.kbdStyle, 240)
         ProgressBar.Value += 1
         System.Windows.Forms.Application.DoEvents()
 
 
         If CheckBox_Add_Swell.Checked Then
-            write_division(2, "SWELL", "Swell", structures.console.kbdStyle, 160)
+            write_division(Swell, "SWELL", "Swell", structures.console.kbdStyle, 160)
             ProgressBar.Value += 1
             System.Windows.Forms.Application.DoEvents()
 
         End If
         If CheckBox_Add_Positive.Checked Then
-            write_division(3, "POSITIVE", "Posit", structures.console.kbdStyle, 320)
+            write_division(Positive, "POSITIVE", "Posit", structures.console.kbdStyle, 320)
             ProgressBar.Value += 1
             System.Windows.Forms.Application.DoEvents()
 
         End If
         If CheckBox_Add_Choir.Checked Then
-            write_division(4, "CHOIR", "Choir", structures.console.kbdStyle, 80)
+            write_division(choir, "CHOIR", "Choir", structures.console.kbdStyle, 80)
             ProgressBar.Value += 1
             System.Windows.Forms.Application.DoEvents()
 

@@ -56,7 +56,7 @@ Partial Public Class FormMain
         For j = 0 To nbr_of_manuals - 1
             ' Manual 0, the one shown in NumericPedal, defaults to 32 keys; every other manual
             ' defaults to 49.
-            If j = 0 Then
+            If j = Pedal Then
                 default_value = 32
             Else
                 default_value = 49
@@ -82,11 +82,11 @@ Partial Public Class FormMain
             Dim divCount As Integer = read_inifile.read_ini(filePath, section, keyname, default_value).ToString
             ' Only manuals 0 to 4 have a divisional control; counts for any further manual are
             ' read but not shown.
-            If j = 0 Then NumericPedal.Value = divCount
-            If j = 1 Then NumericGreat.Value = divCount
-            If j = 2 Then NumericSwell.Value = divCount
-            If j = 3 Then NumericPositive.Value = divCount
-            If j = 4 Then NumericChoir.Value = divCount
+            If j = Pedal Then NumericPedal.Value = divCount
+            If j = Great Then NumericGreat.Value = divCount
+            If j = Swell Then NumericSwell.Value = divCount
+            If j = Positive Then NumericPositive.Value = divCount
+            If j = choir Then NumericChoir.Value = divCount
         Next
         ' Custom screen Height
         keyname = "screenH"
@@ -623,7 +623,7 @@ Partial Public Class FormMain
         End If
 
         ' Manual 1 is the one tied to NumericGreat, which matches selecting RadioButtonGreat.
-        activeManual = 1
+        activeManual = Great
         RadioButtonGreat.Checked = True
         ' activeRank is set to nbr_Of_Ranks, the extra index the stop loop also reaches.
         activeRank = nbr_Of_Ranks

@@ -14,18 +14,18 @@ Partial Public Class FormMain
         ' one of these boxes but not yet saved into manual(...) is overwritten on the next paint.
         ' Setting Checked to a different value raises CheckedChanged, so a handler for that event
         ' also runs from here.
-        CheckBox_Add_Pedal.Checked = manual(0).is_Actived
-        CheckBox_Add_Great.Checked = manual(1).is_Actived
-        CheckBox_Add_Swell.Checked = manual(2).is_Actived
-        CheckBox_Add_Positive.Checked = manual(3).is_Actived
-        CheckBox_Add_Choir.Checked = manual(4).is_Actived
+        CheckBox_Add_Pedal.Checked = manual(Pedal).is_Actived
+        CheckBox_Add_Great.Checked = manual(Great).is_Actived
+        CheckBox_Add_Swell.Checked = manual(Swell).is_Actived
+        CheckBox_Add_Positive.Checked = manual(Positive).is_Actived
+        CheckBox_Add_Choir.Checked = manual(choir).is_Actived
         ' With Option Strict Off the key count is converted to text implicitly. Setting a
         ' different Text raises TextChanged on the box.
-        TextBoxKeyPedal.Text = manual(0).numberOfKeys
-        TextBoxKeyGreat.Text = manual(1).numberOfKeys
-        TextBoxKeySwell.Text = manual(2).numberOfKeys
-        TextBoxKeyPosit.Text = manual(3).numberOfKeys
-        TextBoxKeyChoir.Text = manual(4).numberOfKeys
+        TextBoxKeyPedal.Text = manual(Pedal).numberOfKeys
+        TextBoxKeyGreat.Text = manual(Great).numberOfKeys
+        TextBoxKeySwell.Text = manual(Swell).numberOfKeys
+        TextBoxKeyPosit.Text = manual(Positive).numberOfKeys
+        TextBoxKeyChoir.Text = manual(choir).numberOfKeys
     End Sub
     '-------------------------------------------------------------------------------
     ' MANAGE RANK PANEL

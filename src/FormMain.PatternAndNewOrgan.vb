@@ -208,7 +208,7 @@ Partial Public Class FormMain
 
         ' The manual radio buttons set activeRank to nbr_Of_Ranks, so the selection comes first.
         RadioButtonGreat.Checked = True
-        activeManual = 1
+        activeManual = Great
         activeRank = 0
 
         ' No pattern stays open: each template opener names its own after this reset.

@@ -12,18 +12,18 @@ Partial Public Class FormMain
         mstoprank = CInt(activeRank)
         ' Only manuals 2, 3 and 4 are handled, each gated by its own menu item; for any other
         ' manual nothing changes.
-        If menuAllSwellEnclosed.Checked And activeManual = 2 Then
+        If menuAllSwellEnclosed.Checked And activeManual = Swell Then
             stopRank(m, mstoprank).enclosure = CInt(swBoxID(activeManual))
             CheckBoxIsEnclosed.Checked = True
             CheckBoxIsEnclosed.Refresh()
         End If
-        If menuAllPositiveEnclosed.Checked And activeManual = 3 _
+        If menuAllPositiveEnclosed.Checked And activeManual = Positive _
          Then
             stopRank(m, mstoprank).enclosure = CInt(swBoxID(activeManual))
             CheckBoxIsEnclosed.Checked = True
             CheckBoxIsEnclosed.Refresh()
         End If
-        If menuAllChoirEnclosed.Checked And activeManual = 4 Then
+        If menuAllChoirEnclosed.Checked And activeManual = choir Then
             stopRank(m, mstoprank).enclosure = CInt(swBoxID(activeManual))
             CheckBoxIsEnclosed.Checked = True
             CheckBoxIsEnclosed.Refresh()

@@ -105,7 +105,7 @@ Partial Public Class FormMain
     ''' </summary>
     Private Sub RadioButtonGreat_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonGreat.CheckedChanged
         If RadioButtonGreat.Checked Then
-            activeManual = 1
+            activeManual = Great
         End If
         PanelRank_Paint(Nothing, Nothing)
         ' activeRank is set after the repaint, so PanelRank_Paint still sees the previous rank
@@ -115,7 +115,7 @@ Partial Public Class FormMain
 
     Private Sub RadioButtonswell_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonSwell.CheckedChanged
         If RadioButtonSwell.Checked Then
-            activeManual = 2
+            activeManual = Swell
         End If
         PanelRank_Paint(Nothing, Nothing)
         activeRank = structures.nbr_Of_Ranks
@@ -124,7 +124,7 @@ Partial Public Class FormMain
 
     Private Sub RadioButtonpositive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonPositive.CheckedChanged
         If RadioButtonPositive.Checked Then
-            activeManual = 3
+            activeManual = Positive
         End If
         PanelRank_Paint(Nothing, Nothing)
         activeRank = structures.nbr_Of_Ranks
@@ -132,7 +132,7 @@ Partial Public Class FormMain
 
     Private Sub RadioButtonChoir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonChoir.CheckedChanged
         If RadioButtonChoir.Checked Then
-            activeManual = 4
+            activeManual = choir
         End If
         PanelRank_Paint(Nothing, Nothing)
         activeRank = structures.nbr_Of_Ranks
@@ -140,7 +140,7 @@ Partial Public Class FormMain
 
     Private Sub RadioButtonPedal_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonPedal.CheckedChanged
         If RadioButtonPedal.Checked Then
-            activeManual = 0
+            activeManual = Pedal
         End If
         PanelRank_Paint(Nothing, Nothing)
         activeRank = structures.nbr_Of_Ranks
@@ -148,11 +148,11 @@ Partial Public Class FormMain
 
     Private Sub CheckBox_Add_Swell_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Swell.CheckedChanged
         If CheckBox_Add_Swell.Checked Then
-            structures.manual(2).is_Actived = True
+            structures.manual(Swell).is_Actived = True
             CheckBox_Add_Swell.BackColor = Color.DarkGreen
             RadioButtonSwell.Enabled = True
         Else
-            structures.manual(2).is_Actived = False
+            structures.manual(Swell).is_Actived = False
             CheckBox_Add_Swell.BackColor = Color.LightGreen
             RadioButtonSwell.Enabled = False
         End If
@@ -162,71 +162,70 @@ Partial Public Class FormMain
         ' the other division's handler, for example Coupler26 in the positive handler. Both
         ' handlers must use the same pairing, or the box ends up depending on which checkbox
         ' changed last.
-        CheckBoxCoupler10.Enabled = structures.manual(2).is_Actived
-        CheckBoxCoupler11.Enabled = structures.manual(2).is_Actived
-        CheckBoxCoupler12.Enabled = structures.manual(2).is_Actived
-        CheckBoxCoupler13.Enabled = structures.manual(2).is_Actived And structures.manual(0).is_Actived
-        CheckBoxCoupler14.Enabled = structures.manual(2).is_Actived And structures.manual(0).is_Actived
-        CheckBoxCoupler15.Enabled = structures.manual(2).is_Actived And structures.manual(0).is_Actived
-        CheckBoxCoupler16.Enabled = structures.manual(2).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler17.Enabled = structures.manual(2).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler18.Enabled = structures.manual(2).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler26.Enabled = structures.manual(2).is_Actived And structures.manual(3).is_Actived
-        CheckBoxCoupler30.Enabled = structures.manual(2).is_Actived And structures.manual(4).is_Actived
-        CheckBoxCoupler31.Enabled = structures.manual(2).is_Actived And structures.manual(3).is_Actived
-        CheckBoxCoupler32.Enabled = structures.manual(2).is_Actived And structures.manual(3).is_Actived
-        CheckBoxCoupler33.Enabled = structures.manual(2).is_Actived And structures.manual(3).is_Actived
-        CheckBoxCoupler35.Enabled = structures.manual(2).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler37.Enabled = structures.manual(2).is_Actived And structures.manual(4).is_Actived
-        CheckBoxCoupler38.Enabled = structures.manual(2).is_Actived And structures.manual(0).is_Actived
+        CheckBoxCoupler10.Enabled = structures.manual(Swell).is_Actived
+        CheckBoxCoupler11.Enabled = structures.manual(Swell).is_Actived
+        CheckBoxCoupler12.Enabled = structures.manual(Swell).is_Actived
+        CheckBoxCoupler13.Enabled = structures.manual(Swell).is_Actived And structures.manual(Pedal).is_Actived
+        CheckBoxCoupler14.Enabled = structures.manual(Swell).is_Actived And structures.manual(Pedal).is_Actived
+        CheckBoxCoupler15.Enabled = structures.manual(Swell).is_Actived And structures.manual(Pedal).is_Actived
+        CheckBoxCoupler16.Enabled = structures.manual(Swell).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler17.Enabled = structures.manual(Swell).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler18.Enabled = structures.manual(Swell).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler26.Enabled = structures.manual(Swell).is_Actived And structures.manual(Positive).is_Actived
+        CheckBoxCoupler30.Enabled = structures.manual(Swell).is_Actived And structures.manual(choir).is_Actived
+        CheckBoxCoupler31.Enabled = structures.manual(Swell).is_Actived And structures.manual(Positive).is_Actived
+        CheckBoxCoupler32.Enabled = structures.manual(Swell).is_Actived And structures.manual(Positive).is_Actived
+        CheckBoxCoupler33.Enabled = structures.manual(Swell).is_Actived And structures.manual(Positive).is_Actived
+        CheckBoxCoupler35.Enabled = structures.manual(Swell).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler37.Enabled = structures.manual(Swell).is_Actived And structures.manual(choir).is_Actived
+        CheckBoxCoupler38.Enabled = structures.manual(Swell).is_Actived And structures.manual(Pedal).is_Actived
 
     End Sub
 
 
     Private Sub CheckBox_Add_Positive_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Positive.CheckedChanged
         If CheckBox_Add_Positive.Checked Then
-            structures.manual(3).is_Actived = True
+            structures.manual(Positive).is_Actived = True
             CheckBox_Add_Positive.BackColor = Color.DarkBlue
             RadioButtonPositive.Enabled = True
         Else
-            structures.manual(3).is_Actived = False
+            structures.manual(Positive).is_Actived = False
             CheckBox_Add_Positive.BackColor = Color.LightSteelBlue
             RadioButtonPositive.Enabled = False
         End If
         TextBoxKeyPosit.BackColor = CheckBox_Add_Positive.BackColor
-        CheckBoxCoupler19.Enabled = structures.manual(3).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler20.Enabled = structures.manual(3).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler21.Enabled = structures.manual(3).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler25.Enabled = structures.manual(3).is_Actived And structures.manual(0).is_Actived
-        CheckBoxCoupler26.Enabled = structures.manual(3).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler27.Enabled = structures.manual(3).is_Actived
-        CheckBoxCoupler28.Enabled = structures.manual(3).is_Actived And structures.manual(4).is_Actived
-        CheckBoxCoupler31.Enabled = structures.manual(3).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler32.Enabled = structures.manual(3).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler33.Enabled = structures.manual(3).is_Actived And structures.manual(2).is_Actived
+        CheckBoxCoupler19.Enabled = structures.manual(Positive).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler20.Enabled = structures.manual(Positive).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler21.Enabled = structures.manual(Positive).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler25.Enabled = structures.manual(Positive).is_Actived And structures.manual(Pedal).is_Actived
+        CheckBoxCoupler26.Enabled = structures.manual(Positive).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler27.Enabled = structures.manual(Positive).is_Actived
+        CheckBoxCoupler28.Enabled = structures.manual(Positive).is_Actived And structures.manual(choir).is_Actived
+        CheckBoxCoupler31.Enabled = structures.manual(Positive).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler32.Enabled = structures.manual(Positive).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler33.Enabled = structures.manual(Positive).is_Actived And structures.manual(Swell).is_Actived
 
     End Sub
 
 
     Private Sub CheckBox_Add_Choir_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Choir.CheckedChanged
-        ' The choir division is driven by CheckBox_Add_Choir and stored in manual(4).
         If CheckBox_Add_Choir.Checked Then
-            structures.manual(4).is_Actived = True
+            structures.manual(choir).is_Actived = True
             CheckBox_Add_Choir.BackColor = Color.DarkMagenta
             RadioButtonChoir.Enabled = True
         Else
-            structures.manual(4).is_Actived = False
+            structures.manual(choir).is_Actived = False
             CheckBox_Add_Choir.BackColor = Color.Plum
             RadioButtonChoir.Enabled = False
         End If
         TextBoxKeyChoir.BackColor = CheckBox_Add_Choir.BackColor
-        CheckBoxCoupler22.Enabled = structures.manual(4).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler23.Enabled = structures.manual(4).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler24.Enabled = structures.manual(4).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler28.Enabled = structures.manual(4).is_Actived And structures.manual(3).is_Actived
-        CheckBoxCoupler29.Enabled = structures.manual(4).is_Actived And structures.manual(0).is_Actived
-        CheckBoxCoupler30.Enabled = structures.manual(4).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler37.Enabled = structures.manual(4).is_Actived And structures.manual(2).is_Actived
+        CheckBoxCoupler22.Enabled = structures.manual(choir).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler23.Enabled = structures.manual(choir).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler24.Enabled = structures.manual(choir).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler28.Enabled = structures.manual(choir).is_Actived And structures.manual(Positive).is_Actived
+        CheckBoxCoupler29.Enabled = structures.manual(choir).is_Actived And structures.manual(Pedal).is_Actived
+        CheckBoxCoupler30.Enabled = structures.manual(choir).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler37.Enabled = structures.manual(choir).is_Actived And structures.manual(Swell).is_Actived
         PanelCouplers_Paint(Nothing, Nothing)
     End Sub
 
@@ -234,42 +233,42 @@ Partial Public Class FormMain
     Private Sub CheckBox_Add_Great_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Great.CheckedChanged
         ' Here the manual state is taken directly from the checkbox, and the coupler enables below
         ' read it, so it must be set first.
-        structures.manual(1).is_Actived = CheckBox_Add_Great.Checked
-        CheckBoxCoupler04.Enabled = structures.manual(1).is_Actived
-        CheckBoxCoupler05.Enabled = structures.manual(1).is_Actived
-        CheckBoxCoupler06.Enabled = structures.manual(1).is_Actived
-        CheckBoxCoupler07.Enabled = structures.manual(1).is_Actived And structures.manual(0).is_Actived
-        CheckBoxCoupler08.Enabled = structures.manual(1).is_Actived And structures.manual(0).is_Actived
-        CheckBoxCoupler09.Enabled = structures.manual(1).is_Actived And structures.manual(0).is_Actived
-        CheckBoxCoupler16.Enabled = structures.manual(1).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler17.Enabled = structures.manual(1).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler18.Enabled = structures.manual(1).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler19.Enabled = structures.manual(1).is_Actived And structures.manual(3).is_Actived
-        CheckBoxCoupler20.Enabled = structures.manual(1).is_Actived And structures.manual(3).is_Actived
-        CheckBoxCoupler21.Enabled = structures.manual(1).is_Actived And structures.manual(3).is_Actived
-        CheckBoxCoupler22.Enabled = structures.manual(1).is_Actived And structures.manual(4).is_Actived
-        CheckBoxCoupler23.Enabled = structures.manual(1).is_Actived And structures.manual(4).is_Actived
-        CheckBoxCoupler24.Enabled = structures.manual(1).is_Actived And structures.manual(4).is_Actived
-        CheckBoxCoupler35.Enabled = structures.manual(1).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler36.Enabled = structures.manual(1).is_Actived And structures.manual(0).is_Actived
+        structures.manual(Great).is_Actived = CheckBox_Add_Great.Checked
+        CheckBoxCoupler04.Enabled = structures.manual(Great).is_Actived
+        CheckBoxCoupler05.Enabled = structures.manual(Great).is_Actived
+        CheckBoxCoupler06.Enabled = structures.manual(Great).is_Actived
+        CheckBoxCoupler07.Enabled = structures.manual(Great).is_Actived And structures.manual(Pedal).is_Actived
+        CheckBoxCoupler08.Enabled = structures.manual(Great).is_Actived And structures.manual(Pedal).is_Actived
+        CheckBoxCoupler09.Enabled = structures.manual(Great).is_Actived And structures.manual(Pedal).is_Actived
+        CheckBoxCoupler16.Enabled = structures.manual(Great).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler17.Enabled = structures.manual(Great).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler18.Enabled = structures.manual(Great).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler19.Enabled = structures.manual(Great).is_Actived And structures.manual(Positive).is_Actived
+        CheckBoxCoupler20.Enabled = structures.manual(Great).is_Actived And structures.manual(Positive).is_Actived
+        CheckBoxCoupler21.Enabled = structures.manual(Great).is_Actived And structures.manual(Positive).is_Actived
+        CheckBoxCoupler22.Enabled = structures.manual(Great).is_Actived And structures.manual(choir).is_Actived
+        CheckBoxCoupler23.Enabled = structures.manual(Great).is_Actived And structures.manual(choir).is_Actived
+        CheckBoxCoupler24.Enabled = structures.manual(Great).is_Actived And structures.manual(choir).is_Actived
+        CheckBoxCoupler35.Enabled = structures.manual(Great).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler36.Enabled = structures.manual(Great).is_Actived And structures.manual(Pedal).is_Actived
     End Sub
 
     Private Sub CheckBox_Add_Pedal_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Add_Pedal.CheckedChanged
-        structures.manual(0).is_Actived = CheckBox_Add_Pedal.Checked
-        CheckBoxCoupler01.Enabled = structures.manual(0).is_Actived
-        CheckBoxCoupler02.Enabled = structures.manual(0).is_Actived
-        CheckBoxCoupler03.Enabled = structures.manual(0).is_Actived
-        CheckBoxCoupler07.Enabled = structures.manual(0).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler08.Enabled = structures.manual(0).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler09.Enabled = structures.manual(0).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler13.Enabled = structures.manual(0).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler14.Enabled = structures.manual(0).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler15.Enabled = structures.manual(0).is_Actived And structures.manual(2).is_Actived
-        CheckBoxCoupler25.Enabled = structures.manual(0).is_Actived And structures.manual(3).is_Actived
-        CheckBoxCoupler29.Enabled = structures.manual(0).is_Actived And structures.manual(4).is_Actived
-        CheckBoxCoupler34.Enabled = structures.manual(0).is_Actived
-        CheckBoxCoupler36.Enabled = structures.manual(0).is_Actived And structures.manual(1).is_Actived
-        CheckBoxCoupler38.Enabled = structures.manual(0).is_Actived And structures.manual(2).is_Actived
+        structures.manual(Pedal).is_Actived = CheckBox_Add_Pedal.Checked
+        CheckBoxCoupler01.Enabled = structures.manual(Pedal).is_Actived
+        CheckBoxCoupler02.Enabled = structures.manual(Pedal).is_Actived
+        CheckBoxCoupler03.Enabled = structures.manual(Pedal).is_Actived
+        CheckBoxCoupler07.Enabled = structures.manual(Pedal).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler08.Enabled = structures.manual(Pedal).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler09.Enabled = structures.manual(Pedal).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler13.Enabled = structures.manual(Pedal).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler14.Enabled = structures.manual(Pedal).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler15.Enabled = structures.manual(Pedal).is_Actived And structures.manual(Swell).is_Actived
+        CheckBoxCoupler25.Enabled = structures.manual(Pedal).is_Actived And structures.manual(Positive).is_Actived
+        CheckBoxCoupler29.Enabled = structures.manual(Pedal).is_Actived And structures.manual(choir).is_Actived
+        CheckBoxCoupler34.Enabled = structures.manual(Pedal).is_Actived
+        CheckBoxCoupler36.Enabled = structures.manual(Pedal).is_Actived And structures.manual(Great).is_Actived
+        CheckBoxCoupler38.Enabled = structures.manual(Pedal).is_Actived And structures.manual(Swell).is_Actived
     End Sub
 
     Private Sub TrackBarVolume36_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarVolume36.Scroll
@@ -332,7 +331,7 @@ Partial Public Class FormMain
             TextBoxKeyGreat.Text = 12
             valNbrOfKeys = 12
         End If
-        structures.manual(1).numberOfKeys = CInt(valNbrOfKeys)
+        structures.manual(Great).numberOfKeys = CInt(valNbrOfKeys)
     End Sub
 
 
@@ -346,7 +345,7 @@ Partial Public Class FormMain
             TextBoxKeyPosit.Text = 12
             valNbrOfKeys = 12
         End If
-        structures.manual(3).numberOfKeys = CInt(valNbrOfKeys)
+        structures.manual(Positive).numberOfKeys = CInt(valNbrOfKeys)
     End Sub
 
 
@@ -360,7 +359,7 @@ Partial Public Class FormMain
             TextBoxKeySwell.Text = 12
             valNbrOfKeys = 12
         End If
-        structures.manual(2).numberOfKeys = CInt(valNbrOfKeys)
+        structures.manual(Swell).numberOfKeys = CInt(valNbrOfKeys)
     End Sub
 
     Private Sub TextBoxKeyChoir_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxKeyChoir.LostFocus
@@ -373,7 +372,7 @@ Partial Public Class FormMain
             TextBoxKeyChoir.Text = 12
             valNbrOfKeys = 12
         End If
-        structures.manual(4).numberOfKeys = CInt(valNbrOfKeys)
+        structures.manual(choir).numberOfKeys = CInt(valNbrOfKeys)
     End Sub
 
     Private Sub TextBoxKeyPedal_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxKeyPedal.LostFocus
@@ -387,7 +386,7 @@ Partial Public Class FormMain
             TextBoxKeyPedal.Text = 12
             valNbrOfKeys = 12
         End If
-        structures.manual(0).numberOfKeys = CInt(valNbrOfKeys)
+        structures.manual(Pedal).numberOfKeys = CInt(valNbrOfKeys)
     End Sub
 
     Private Sub Button_Show_Edit_ODF(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Edit_ODF.Click
@@ -452,10 +451,10 @@ Partial Public Class FormMain
         menuAllSwellEnclosed.Checked = Not menuAllSwellEnclosed.Checked
         If menuAllSwellEnclosed.Checked Then
             For i As Integer = 0 To structures.nbr_Of_Ranks - 1
-                structures.stopRank(2, i).enclosure = CInt(swBoxID(2))
+                structures.stopRank(Swell, i).enclosure = CInt(swBoxID(Swell))
                 ' A rank with swell box model 0 is given model 1, so every enclosed rank has a
                 ' model.
-                If structures.stopRank(2, i).swellBoxModel = 0 Then structures.stopRank(2, i).swellBoxModel = 1
+                If structures.stopRank(Swell, i).swellBoxModel = 0 Then structures.stopRank(Swell, i).swellBoxModel = 1
             Next
             ' The numeric box is raised to 1 to match the model given to the enclosed ranks.
             If NumericSwellBox.Value = 0 Then NumericSwellBox.Value = 1
@@ -466,8 +465,8 @@ Partial Public Class FormMain
         menuAllPositiveEnclosed.Checked = Not menuAllPositiveEnclosed.Checked
         If menuAllPositiveEnclosed.Checked Then
             For i As Integer = 0 To structures.nbr_Of_Ranks - 1
-                structures.stopRank(3, i).enclosure = CInt(swBoxID(3))
-                If structures.stopRank(3, i).swellBoxModel = 0 Then structures.stopRank(3, i).swellBoxModel = 1
+                structures.stopRank(Positive, i).enclosure = CInt(swBoxID(Positive))
+                If structures.stopRank(Positive, i).swellBoxModel = 0 Then structures.stopRank(Positive, i).swellBoxModel = 1
             Next
             If NumericSwellBox.Value = 0 Then NumericSwellBox.Value = 1
         End If
@@ -477,8 +476,8 @@ Partial Public Class FormMain
         menuAllChoirEnclosed.Checked = Not menuAllChoirEnclosed.Checked
         If menuAllChoirEnclosed.Checked Then
             For i As Integer = 0 To structures.nbr_Of_Ranks - 1
-                structures.stopRank(4, i).enclosure = CInt(swBoxID(4))
-                If structures.stopRank(4, i).swellBoxModel = 0 Then structures.stopRank(4, i).swellBoxModel = 1
+                structures.stopRank(choir, i).enclosure = CInt(swBoxID(choir))
+                If structures.stopRank(choir, i).swellBoxModel = 0 Then structures.stopRank(choir, i).swellBoxModel = 1
             Next
             If NumericSwellBox.Value = 0 Then NumericSwellBox.Value = 1
         End If

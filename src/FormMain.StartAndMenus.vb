@@ -41,11 +41,11 @@ Partial Public Class FormMain
     ' CONSOLE : divisionals, generals, unique ID, screen size
     '-------------------------------------------------------------------------------
     Private Sub NumericDivisionals_ValueChanged(sender As Object, e As EventArgs) Handles NumericPedal.ValueChanged, NumericGreat.ValueChanged, NumericSwell.ValueChanged, NumericPositive.ValueChanged, NumericChoir.ValueChanged
-        manual(0).numberOfDivisionals = CInt(NumericPedal.Value)
-        manual(1).numberOfDivisionals = CInt(NumericGreat.Value)
-        manual(2).numberOfDivisionals = CInt(NumericSwell.Value)
-        manual(3).numberOfDivisionals = CInt(NumericPositive.Value)
-        manual(4).numberOfDivisionals = CInt(NumericChoir.Value)
+        manual(Pedal).numberOfDivisionals = CInt(NumericPedal.Value)
+        manual(Great).numberOfDivisionals = CInt(NumericGreat.Value)
+        manual(Swell).numberOfDivisionals = CInt(NumericSwell.Value)
+        manual(Positive).numberOfDivisionals = CInt(NumericPositive.Value)
+        manual(choir).numberOfDivisionals = CInt(NumericChoir.Value)
     End Sub
 
     Private Sub NumericGenerals_ValueChanged(sender As Object, e As EventArgs) Handles NumericGenerals.ValueChanged

@@ -27,8 +27,8 @@ Partial Public Class FormMain
             ' Covers manual 2 only, indices 0 to nbr_Of_Ranks - 1; with zero ranks nothing
             ' changes.
             For i As Integer = 0 To structures.nbr_Of_Ranks - 1
-                structures.stopRank(2, i).tremulantID = structures.manual(2).tremID
-                structures.stopRank(2, i).tremulantModel = 1
+                structures.stopRank(Swell, i).tremulantID = structures.manual(Swell).tremID
+                structures.stopRank(Swell, i).tremulantModel = 1
             Next
         End If
     End Sub
