@@ -232,7 +232,7 @@ Partial Public Class FormMain
     ''' already hold a valid index.
     ''' </summary>
     Private Sub TextBoxMediumDuration_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxMediumDuration.TextChanged
-        Dim i As Integer = CInt((Val(TextBoxMediumDuration.Text)))
+        Dim i As Integer = CInt(Val(TextBoxMediumDuration.Text))
         ' The ceiling reuses manualBasicCode (2000), so a stored value is 1 to 1999, the same
         ' range the Leave handler keeps. The value is stored on every keystroke. Typing "1500"
         ' stores 1, 15, 150 and then 1500. Typing "25000" stores up to 250, then empties it at
@@ -255,7 +255,7 @@ Partial Public Class FormMain
     End Sub
     Private Sub TextBoxShortDuration_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxShortDuration.TextChanged
         ' Stored as the medium duration is, within 1 to 1999 ms.
-        Dim i As Integer = CInt((Val(TextBoxShortDuration.Text)))
+        Dim i As Integer = CInt(Val(TextBoxShortDuration.Text))
         If i > 0 And i < manualBasicCode Then
             Rank(activeRank).shortDuration = CStr(i)
         Else
@@ -280,7 +280,7 @@ Partial Public Class FormMain
         ' Scroll is raised only by user interaction, not by setting Value in code, so the label
         ' and Grid change only when the slider is moved. For example, a value of 10 shows "10 x
         ' 10". A value outside the Short range makes CShort throw.
-        Grid = CShort((TrackBarGrid.Value))
+        Grid = CShort(TrackBarGrid.Value)
         LabelGrid.Text = Grid.ToString & " x " & Grid.ToString
     End Sub
     Private Sub RadioButtonButtonID24_CheckedChanged(sender As Object, e As System.EventArgs) Handles RadioButtonGenButtonID24.CheckedChanged
@@ -337,9 +337,9 @@ Partial Public Class FormMain
         ' 768 the limit is 728, so an entry of 800 becomes 728 in both the box and
         ' console.generalsPosY. screenH must be set before this box is used, because 0 would make
         ' the limit -40.
-        If gy > CInt(screenH - 40) Then
-            console.generalsPosY = CInt(screenH - 40)
-            TextBoxGenY.Text = CStr(CInt(screenH - 40))
+        If gy > screenH - 40 Then
+            console.generalsPosY = screenH - 40
+            TextBoxGenY.Text = CStr(screenH - 40)
         End If
     End Sub
     Private Sub TextBoxGenY_TextChanged(sender As Object, e As System.EventArgs) Handles TextBoxGenY.TextChanged
@@ -349,7 +349,7 @@ Partial Public Class FormMain
         ' Strictly below screenH - 40, so while typing, a value at or above the limit is not
         ' stored. The Leave handler then clamps it. Writing the clamped text in Leave raises this
         ' event again, but that value is not below the limit, so nothing is stored a second time.
-        If gy < CInt(screenH - 40) Then
+        If gy < screenH - 40 Then
             console.generalsPosY = CInt(Val(TextBoxGenY.Text))
         End If
     End Sub
@@ -370,9 +370,9 @@ Partial Public Class FormMain
         ' last.
         stopRank(activeManual, activeRank).tremulantModel = 1
         ' The stop takes the tremulant ID of its manual, narrowed to Short. An ID outside the
-        ' Short range makes CShort throw. activeManual and activeRank must both be valid indices
+        ' Short range throws. activeManual and activeRank must both be valid indices
         ' for stopRank and manual.
-        stopRank(activeManual, activeRank).tremulantID = CShort((manual(activeManual).tremID))
+        stopRank(activeManual, activeRank).tremulantID = manual(activeManual).tremID
         LabelTremulant.Text = CStr(manual(activeManual).tremID)
     End Sub
     Private Sub RadioButtonTremGambe8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTremGambe8.CheckedChanged
@@ -380,21 +380,21 @@ Partial Public Class FormMain
         ' Model 2. It also runs on uncheck and copies the manual's tremulant ID the same way as
         ' model 1.
         stopRank(activeManual, activeRank).tremulantModel = 2
-        stopRank(activeManual, activeRank).tremulantID = CShort((manual(activeManual).tremID))
+        stopRank(activeManual, activeRank).tremulantID = manual(activeManual).tremID
         LabelTremulant.Text = CStr(manual(activeManual).tremID)
     End Sub
     Private Sub RadioButtonTremTrumpet8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTremTrumpet8.CheckedChanged
 
         ' Model 3. It has the same uncheck and ID behaviour as model 1.
         stopRank(activeManual, activeRank).tremulantModel = 3
-        stopRank(activeManual, activeRank).tremulantID = CShort((manual(activeManual).tremID))
+        stopRank(activeManual, activeRank).tremulantID = manual(activeManual).tremID
         LabelTremulant.Text = CStr(manual(activeManual).tremID)
     End Sub
     Private Sub RadioButtonTremSalicet4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTremSalicet4.CheckedChanged
 
         ' Model 4. It has the same uncheck and ID behaviour as model 1.
         stopRank(activeManual, activeRank).tremulantModel = 4
-        stopRank(activeManual, activeRank).tremulantID = CShort((manual(activeManual).tremID))
+        stopRank(activeManual, activeRank).tremulantID = manual(activeManual).tremID
         LabelTremulant.Text = CStr(manual(activeManual).tremID)
     End Sub
 

@@ -14,7 +14,6 @@ Partial Public Class FormMain
         Dim result As Object
         Dim keyname, section As Object
         Dim filePath As String = String.Empty
-        Dim loadType As RichTextBoxStreamType = RichTextBoxStreamType.PlainText
 
         OpenFileDialog1.InitialDirectory = Application.StartupPath & "\COD files"
         OpenFileDialog1.DefaultExt = "COD"
@@ -25,7 +24,7 @@ Partial Public Class FormMain
             filePath = OpenFileDialog1.FileName
             ' The file is also shown in RTBox as plain text. Every value below is read again from
             ' disk through filePath, not from the box.
-            RTBox.LoadFile(filePath, loadType)
+            RTBox.LoadFile(filePath, RichTextBoxStreamType.PlainText)
         Else
             ' Each language flag is tested separately, so more than one set flag shows more than
             ' one box.
@@ -66,7 +65,7 @@ Partial Public Class FormMain
             keyname = manual(j).name & "_Actived"
             default_value = "N"
             Dim res As String
-            res = read_inifile.read_ini(filePath, section, keyname, default_value).ToString
+            res = read_inifile.read_ini(filePath, section, keyname, default_value)
             ' The comparison ignores case; any value other than y or Y, including a missing key,
             ' clears the flag.
             If res.ToUpper = "Y" Then
@@ -79,7 +78,7 @@ Partial Public Class FormMain
             ' The string is converted implicitly to Integer, and non-numeric text throws.
             ' Assigning the result to a NumericUpDown also throws if it lies outside that
             ' control's Minimum and Maximum.
-            Dim divCount As Integer = read_inifile.read_ini(filePath, section, keyname, default_value).ToString
+            Dim divCount As Integer = read_inifile.read_ini(filePath, section, keyname, default_value)
             ' Only manuals 0 to 4 have a divisional control; counts for any further manual are
             ' read but not shown.
             If j = Pedal Then NumericPedal.Value = divCount
@@ -106,7 +105,7 @@ Partial Public Class FormMain
         ' Background Image
         keyname = "bkgroundImg"
         default_value = 1
-        bkGroundStyle = read_inifile.read_ini(filePath, section, keyname, default_value).ToString
+        bkGroundStyle = read_inifile.read_ini(filePath, section, keyname, default_value)
         ' Any value other than 2 to 6, including 1 and unreadable text, falls back to background
         ' 1.
         Select Case bkGroundStyle
@@ -132,14 +131,14 @@ Partial Public Class FormMain
             ' retrieve Custom image package and check presence ...
             keyname = "imagePackage"
             default_value = "001154"
-            customImage.required = read_inifile.read_ini(filePath, section, keyname, default_value).ToString
+            customImage.required = read_inifile.read_ini(filePath, section, keyname, default_value)
             keyname = "imageFolder"
             default_value = ""
-            customImage.folder = read_inifile.read_ini(filePath, section, keyname, default_value).ToString
+            customImage.folder = read_inifile.read_ini(filePath, section, keyname, default_value)
             keyname = "imageFile"
-            customImage.file = read_inifile.read_ini(filePath, section, keyname, default_value).ToString
+            customImage.file = read_inifile.read_ini(filePath, section, keyname, default_value)
             keyname = "imageName"
-            customImage.name = read_inifile.read_ini(filePath, section, keyname, default_value).ToString
+            customImage.name = read_inifile.read_ini(filePath, section, keyname, default_value)
 
             Try
                 ' Image.FromFile keeps the image file open for as long as the image is in use.
@@ -311,52 +310,50 @@ Partial Public Class FormMain
 
         ' retrieve ranks definitions
         For j = 0 To nbr_Of_Ranks - 1
-            ' Integer copy of the Object loop counter, used for array indexing.
-            Dim j2Int As Integer = j
             ' Rank 7 reads section "RANK_07".
             section = "RANK_" & Format(j, "00")
             keyname = "sampleSet"
             default_value = ""
-            Rank(j2Int).sampleSet = read_inifile.read_ini(filePath, section, keyname, default_value)
+            Rank(j).sampleSet = read_inifile.read_ini(filePath, section, keyname, default_value)
             keyname = "sampleFolder"
             default_value = ""
-            Rank(j2Int).rankFolder = read_inifile.read_ini(filePath, section, keyname, default_value)
+            Rank(j).rankFolder = read_inifile.read_ini(filePath, section, keyname, default_value)
             keyname = "rankNumber"
             default_value = ""
-            Rank(j2Int).rankNumber = read_inifile.read_ini(filePath, section, keyname, default_value)
+            Rank(j).rankNumber = read_inifile.read_ini(filePath, section, keyname, default_value)
             keyname = "rankName"
             default_value = ""
-            Rank(j2Int).rankName = read_inifile.read_ini(filePath, section, keyname, default_value)
+            Rank(j).rankName = read_inifile.read_ini(filePath, section, keyname, default_value)
             keyname = "releaseFolder"
             default_value = ""
-            Rank(j2Int).NormalReleaseFolder = read_inifile.read_ini(filePath, section, keyname, default_value)
+            Rank(j).NormalReleaseFolder = read_inifile.read_ini(filePath, section, keyname, default_value)
             ' A separate-release flag is "Y" when its folder is given and "N" when it is empty.
-            If Rank(j2Int).NormalReleaseFolder <> "" Then
-                Rank(j2Int).withSeparateNormalRelease = "Y"
+            If Rank(j).NormalReleaseFolder <> "" Then
+                Rank(j).withSeparateNormalRelease = "Y"
             Else
-                Rank(j2Int).withSeparateNormalRelease = "N"
+                Rank(j).withSeparateNormalRelease = "N"
             End If
             ' default_value is still "" from the release folder read, so a missing medium or short
             ' folder or duration comes back empty.
             keyname = "mediumReleaseFolder"
 
-            Rank(j2Int).mediumReleaseFolder = read_inifile.read_ini(filePath, section, keyname, default_value)
-            If Rank(j2Int).mediumReleaseFolder <> "" Then
-                Rank(j2Int).withSeparateMediumRelease = "Y"
+            Rank(j).mediumReleaseFolder = read_inifile.read_ini(filePath, section, keyname, default_value)
+            If Rank(j).mediumReleaseFolder <> "" Then
+                Rank(j).withSeparateMediumRelease = "Y"
                 keyname = "mediumDuration"
-                Rank(j2Int).mediumDuration = read_inifile.read_ini(filePath, section, keyname, default_value)
+                Rank(j).mediumDuration = read_inifile.read_ini(filePath, section, keyname, default_value)
             Else
-                Rank(j2Int).withSeparateMediumRelease = "N"
+                Rank(j).withSeparateMediumRelease = "N"
             End If
 
             keyname = "shortReleaseFolder"
-            Rank(j2Int).shortReleaseFolder = read_inifile.read_ini(filePath, section, keyname, default_value)
-            If Rank(j2Int).shortReleaseFolder <> "" Then
-                Rank(j2Int).withSeparateShortRelease = "Y"
+            Rank(j).shortReleaseFolder = read_inifile.read_ini(filePath, section, keyname, default_value)
+            If Rank(j).shortReleaseFolder <> "" Then
+                Rank(j).withSeparateShortRelease = "Y"
                 keyname = "shortDuration"
-                Rank(j2Int).shortDuration = read_inifile.read_ini(filePath, section, keyname, default_value)
+                Rank(j).shortDuration = read_inifile.read_ini(filePath, section, keyname, default_value)
             Else
-                Rank(j2Int).withSeparateShortRelease = "N"
+                Rank(j).withSeparateShortRelease = "N"
             End If
 
         Next
@@ -369,20 +366,18 @@ Partial Public Class FormMain
             ' k runs up to nbr_Of_Ranks inclusive, one step past the rank loop above, so stopRank
             ' and Rank must both have a slot at index nbr_Of_Ranks.
             For k = 0 To nbr_Of_Ranks
-                Dim j2Int As Integer = j
-                Dim k2Int As Integer = k
                 ' The section name is one digit for the manual and two for the rank; manual 1,
                 ' rank 5 gives "STOP_105", and manual 0, rank 12 gives "STOP_012".
                 section = "STOP_" & Format(j, "0") & Format(k, "00")
                 keyname = "checked"
                 default_value = "N"
-                result = read_inifile.read_ini(filePath, section, keyname, default_value).ToString.ToUpper
+                result = read_inifile.read_ini(filePath, section, keyname, default_value).ToUpper
                 If result = "Y" Then
-                    stopRank(j2Int, k2Int).boxChecked = True
+                    stopRank(j, k).boxChecked = True
                     manual(j).Has_Stops = True
                     totalStopsCount += 1
                 Else
-                    stopRank(j2Int, k2Int).boxChecked = False
+                    stopRank(j, k).boxChecked = False
                 End If
 
                 keyname = "isStereo"
@@ -390,45 +385,45 @@ Partial Public Class FormMain
                 ' uppercased, so only an exact "Y" sets stereo.
                 result = read_inifile.read_ini(filePath, section, keyname, default_value)
                 If result = "Y" Then
-                    stopRank(j2Int, k2Int).isStereo = True
+                    stopRank(j, k).isStereo = True
                 Else
-                    stopRank(j2Int, k2Int).isStereo = False
+                    stopRank(j, k).isStereo = False
                 End If
 
                 keyname = "pipesLayout"
                 default_value = 1
-                stopRank(j2Int, k2Int).pipesLayout = read_inifile.read_ini(filePath, section, keyname, default_value)
+                stopRank(j, k).pipesLayout = read_inifile.read_ini(filePath, section, keyname, default_value)
 
                 keyname = "displayedname"
                 ' The displayed name falls back to the rank name, so the RANK_ sections must be
                 ' read before the stops.
-                default_value = Rank(k2Int).rankName
-                stopRank(j2Int, k2Int).displayedName = read_inifile.read_ini(filePath, section, keyname, default_value)
+                default_value = Rank(k).rankName
+                stopRank(j, k).displayedName = read_inifile.read_ini(filePath, section, keyname, default_value)
 
                 keyname = "volume36"
                 default_value = 0
-                stopRank(j2Int, k2Int).volume36 = read_inifile.read_ini(filePath, section, keyname, default_value)
+                stopRank(j, k).volume36 = read_inifile.read_ini(filePath, section, keyname, default_value)
 
                 keyname = "volume96"
                 default_value = 0
-                stopRank(j2Int, k2Int).volume96 = read_inifile.read_ini(filePath, section, keyname, default_value)
+                stopRank(j, k).volume96 = read_inifile.read_ini(filePath, section, keyname, default_value)
 
                 keyname = "pitch36"
                 default_value = 0
-                stopRank(j2Int, k2Int).pitch36 = read_inifile.read_ini(filePath, section, keyname, default_value)
+                stopRank(j, k).pitch36 = read_inifile.read_ini(filePath, section, keyname, default_value)
 
                 keyname = "pitch96"
                 default_value = 0
-                stopRank(j2Int, k2Int).pitch96 = read_inifile.read_ini(filePath, section, keyname, default_value)
+                stopRank(j, k).pitch96 = read_inifile.read_ini(filePath, section, keyname, default_value)
 
                 keyname = "transpo"
                 default_value = 0
-                stopRank(j2Int, k2Int).transpo = read_inifile.read_ini(filePath, section, keyname, default_value)
+                stopRank(j, k).transpo = read_inifile.read_ini(filePath, section, keyname, default_value)
 
                 keyname = "enclosure"
                 default_value = ""
                 ' The empty default goes through Val, so a missing enclosure becomes 0.
-                stopRank(j2Int, k2Int).enclosure = Val(read_inifile.read_ini(filePath, section, keyname, default_value))
+                stopRank(j, k).enclosure = Val(read_inifile.read_ini(filePath, section, keyname, default_value))
 
                 keyname = "swellBoxModel"
                 default_value = 0

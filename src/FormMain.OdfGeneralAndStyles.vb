@@ -159,7 +159,6 @@ Partial Public Class FormMain
     ''' index there.
     ''' </summary>
     Private Sub write_custom_display_control_ID_2(ByVal idx As Integer)
-        Dim i As Integer = idx
         ' Unlike the general and page writers, this emits no ObjectList wrapper, so its output
         ' must be placed inside one by the caller.
         FormODF.RTB.Text += vbLf & "<customdisplaycontrolstyle>"
@@ -172,16 +171,16 @@ Partial Public Class FormMain
         ' The clickable area runs from 0,0 to the entry's w,h.
         FormODF.RTB.Text += vbLf & "<ClickableAreaPosPixelsRelativeToTopLeftOfControl_LeftX>0</ClickableAreaPosPixelsRelativeToTopLeftOfControl_LeftX>"
         FormODF.RTB.Text += vbLf & "<ClickableAreaPosPixelsRelativeToTopLeftOfControl_TopY>0</ClickableAreaPosPixelsRelativeToTopLeftOfControl_TopY>"
-        FormODF.RTB.Text += vbLf & "<ClickableAreaPosPixelsRelativeToTopLeftOfControl_RightX>" & structures.customButton(i).w & "</ClickableAreaPosPixelsRelativeToTopLeftOfControl_RightX>"
-        FormODF.RTB.Text += vbLf & "<ClickableAreaPosPixelsRelativeToTopLeftOfControl_Bottom>" & structures.customButton(i).h & "</ClickableAreaPosPixelsRelativeToTopLeftOfControl_Bottom>"
+        FormODF.RTB.Text += vbLf & "<ClickableAreaPosPixelsRelativeToTopLeftOfControl_RightX>" & structures.customButton(idx).w & "</ClickableAreaPosPixelsRelativeToTopLeftOfControl_RightX>"
+        FormODF.RTB.Text += vbLf & "<ClickableAreaPosPixelsRelativeToTopLeftOfControl_Bottom>" & structures.customButton(idx).h & "</ClickableAreaPosPixelsRelativeToTopLeftOfControl_Bottom>"
         ' The mask and stage file names get this folder prefix, so the entry holds only the file
         ' name.
-        FormODF.RTB.Text += vbLf & "<Image_TransparencyMaskFilename>HauptwerkStandardImages/" & structures.customButton(i).imgMask & "</Image_TransparencyMaskFilename>"
+        FormODF.RTB.Text += vbLf & "<Image_TransparencyMaskFilename>HauptwerkStandardImages/" & structures.customButton(idx).imgMask & "</Image_TransparencyMaskFilename>"
         ' Two stages: Stage00 takes imgOff and Stage01 takes imgOn. Stages 02 to 15 are written
         ' empty to match that count.
         FormODF.RTB.Text += vbLf & "<Image_NumberOfStages>2</Image_NumberOfStages>"
-        FormODF.RTB.Text += vbLf & "<Image_Stage00_ImageFilename>HauptwerkStandardImages/" & structures.customButton(i).imgOff & "</Image_Stage00_ImageFilename>"
-        FormODF.RTB.Text += vbLf & "<Image_Stage01_ImageFilename>HauptwerkStandardImages/" & structures.customButton(i).imgOn & "</Image_Stage01_ImageFilename>"
+        FormODF.RTB.Text += vbLf & "<Image_Stage00_ImageFilename>HauptwerkStandardImages/" & structures.customButton(idx).imgOff & "</Image_Stage00_ImageFilename>"
+        FormODF.RTB.Text += vbLf & "<Image_Stage01_ImageFilename>HauptwerkStandardImages/" & structures.customButton(idx).imgOn & "</Image_Stage01_ImageFilename>"
         FormODF.RTB.Text += vbLf & "<Image_Stage02_ImageFilename></Image_Stage02_ImageFilename>"
         FormODF.RTB.Text += vbLf & "<Image_Stage03_ImageFilename></Image_Stage03_ImageFilename>"
         FormODF.RTB.Text += vbLf & "<Image_Stage04_ImageFilename></Image_Stage04_ImageFilename>"
@@ -200,17 +199,17 @@ Partial Public Class FormMain
         ' texte
         FormODF.RTB.Text += vbLf & "<Text_HasText>Y</Text_HasText>"
         FormODF.RTB.Text += vbLf & "<Text_Font_FaceName>Verdana</Text_Font_FaceName>"
-        FormODF.RTB.Text += vbLf & "<Text_Font_HeightPixels>" & structures.customButton(i).txtSize & "</Text_Font_HeightPixels>"
+        FormODF.RTB.Text += vbLf & "<Text_Font_HeightPixels>" & structures.customButton(idx).txtSize & "</Text_Font_HeightPixels>"
         FormODF.RTB.Text += vbLf & "<Text_Font_WeightCode>2</Text_Font_WeightCode>" ' 400 to 1000 = 1=400; 2=700, 3=900
         FormODF.RTB.Text += vbLf & "<Text_Font_IsItalic>N</Text_Font_IsItalic>"
         FormODF.RTB.Text += vbLf & "<Text_Font_IsUnderlined>N</Text_Font_IsUnderlined>"
-        FormODF.RTB.Text += vbLf & "<Text_RGBColour_Red>" & structures.customButton(i).r & "</Text_RGBColour_Red>"
-        FormODF.RTB.Text += vbLf & "<Text_RGBColour_Green>" & structures.customButton(i).g & "</Text_RGBColour_Green>"
-        FormODF.RTB.Text += vbLf & "<Text_RGBColour_Blue>" & structures.customButton(i).b & "</Text_RGBColour_Blue>"
-        FormODF.RTB.Text += vbLf & "<Text_BoundingBoxPosPixelsRelToTopLeftOfImage_LeftX>" & structures.customButton(i).txtLeft & "</Text_BoundingBoxPosPixelsRelToTopLeftOfImage_LeftX>"
-        FormODF.RTB.Text += vbLf & "<Text_BoundingBoxPosPixelsRelToTopLeftOfImage_TopY>" & structures.customButton(i).TxtTop & "</Text_BoundingBoxPosPixelsRelToTopLeftOfImage_TopY>"
-        FormODF.RTB.Text += vbLf & "<Text_BoundingBoxPosPixelsRelToTopLeftOfImage_RightX>" & structures.customButton(i).TxtRight & "</Text_BoundingBoxPosPixelsRelToTopLeftOfImage_RightX>"
-        FormODF.RTB.Text += vbLf & "<Text_BoundingBoxPosPixelsRelToTopLeftOfImage_Bottom>" & structures.customButton(i).TxtBottom & "</Text_BoundingBoxPosPixelsRelToTopLeftOfImage_Bottom>"
+        FormODF.RTB.Text += vbLf & "<Text_RGBColour_Red>" & structures.customButton(idx).r & "</Text_RGBColour_Red>"
+        FormODF.RTB.Text += vbLf & "<Text_RGBColour_Green>" & structures.customButton(idx).g & "</Text_RGBColour_Green>"
+        FormODF.RTB.Text += vbLf & "<Text_RGBColour_Blue>" & structures.customButton(idx).b & "</Text_RGBColour_Blue>"
+        FormODF.RTB.Text += vbLf & "<Text_BoundingBoxPosPixelsRelToTopLeftOfImage_LeftX>" & structures.customButton(idx).txtLeft & "</Text_BoundingBoxPosPixelsRelToTopLeftOfImage_LeftX>"
+        FormODF.RTB.Text += vbLf & "<Text_BoundingBoxPosPixelsRelToTopLeftOfImage_TopY>" & structures.customButton(idx).TxtTop & "</Text_BoundingBoxPosPixelsRelToTopLeftOfImage_TopY>"
+        FormODF.RTB.Text += vbLf & "<Text_BoundingBoxPosPixelsRelToTopLeftOfImage_RightX>" & structures.customButton(idx).TxtRight & "</Text_BoundingBoxPosPixelsRelToTopLeftOfImage_RightX>"
+        FormODF.RTB.Text += vbLf & "<Text_BoundingBoxPosPixelsRelToTopLeftOfImage_Bottom>" & structures.customButton(idx).TxtBottom & "</Text_BoundingBoxPosPixelsRelToTopLeftOfImage_Bottom>"
 
         FormODF.RTB.Text += vbLf & "</customdisplaycontrolstyle>"
         ' A single CRLF follows this element, whereas the ObjectList writers end with two.

@@ -163,7 +163,7 @@ Partial Public Class FormMain
     End Sub
 
     ''' <summary>
-    ''' Writes one tremulant entry for manual idxm. The code comes from manual(numT).tremID, and the
+    ''' Writes one tremulant entry for manual idxm. The code comes from manual(idxm).tremID, and the
     ''' display settings come from tremulant(idxm), so both arrays must cover the same index.
     ''' </summary>
     Private Sub write_tremulant(ByVal idxm As Object)
@@ -174,44 +174,40 @@ Partial Public Class FormMain
             tremulant(Man).x = tremulant(Man).forcedX
             tremulant(Man).y = tremulant(Man).forcedY
         End If
-        Dim numT As Integer = CInt(idxm)
-
-        If 1 = 1 Then
-            FormODF.RTB.Text &= vbLf & "--"
-            FormODF.RTB.Text &= vbLf & "<tremulant>"
-            FormODF.RTB.Text &= vbLf & "<TremulantCode>" & manual(numT).tremID & "</TremulantCode>"
-            ' The number is the manual index. For example, idxm 1 gives "Tremulant 1".
-            FormODF.RTB.Text += vbLf & "<Name>Tremulant " & idxm & "</Name>"
-            FormODF.RTB.Text &= vbLf & "<DisplayName>TREMULANT</DisplayName>"
-            FormODF.RTB.Text &= vbLf & "<DefaultToEngaged>N</DefaultToEngaged>"
-            FormODF.RTB.Text &= vbLf & "<SwitchIsLatching>Y</SwitchIsLatching>"
-            FormODF.RTB.Text &= vbLf & "<StoreInDivisionalCombinations>Y</StoreInDivisionalCombinations>"
-            FormODF.RTB.Text &= vbLf & "<StoreInGeneralCombinations>Y</StoreInGeneralCombinations>"
-            FormODF.RTB.Text &= vbLf & "<AccessibleForMIDIInputAndOutput>Y</AccessibleForMIDIInputAndOutput>"
-            FormODF.RTB.Text &= vbLf & "<TremulantCodeFromWhichToCopyState></TremulantCodeFromWhichToCopyState>"
-            FormODF.RTB.Text &= vbLf & "<FrequencyHz>" & manual(numT).tremulantFreq & "</FrequencyHz>"
-            FormODF.RTB.Text &= vbLf & "<MaxFrequencyRandomisationPct>15</MaxFrequencyRandomisationPct>"
-            FormODF.RTB.Text &= vbLf & "<MaxDepthRandomisationPct>15</MaxDepthRandomisationPct>"
-            FormODF.RTB.Text &= vbLf & "<PercussiveEngagingSoundEffect_RankID></PercussiveEngagingSoundEffect_RankID>"
-            FormODF.RTB.Text &= vbLf & "<PercussiveEngagingSoundEffect_MIDINoteNumber>0</PercussiveEngagingSoundEffect_MIDINoteNumber>"
-            FormODF.RTB.Text &= vbLf & "<PercussiveDisengagingSoundEffect_RankID></PercussiveDisengagingSoundEffect_RankID>"
-            FormODF.RTB.Text &= vbLf & "<PercussiveDisengagingSoundEffect_MIDINoteNumber>0</PercussiveDisengagingSoundEffect_MIDINoteNumber>"
-            FormODF.RTB.Text &= vbLf & "<SustainingSoundEffect_RankID></SustainingSoundEffect_RankID>"
-            FormODF.RTB.Text &= vbLf & "<SustainingSoundEffect_MIDINoteNumber>0</SustainingSoundEffect_MIDINoteNumber>"
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay1_DisplayPageID>1</CustomDisplay1_DisplayPageID>"
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay1_Text>TREMULANT</CustomDisplay1_Text>"
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay1_ControlStyleID>" & tremulant(idxm).controlStyleID & "</CustomDisplay1_ControlStyleID>"
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay1_PosPixels_X>" & tremulant(idxm).x & "</CustomDisplay1_PosPixels_X>"
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay1_PosPixels_Y>" & tremulant(idxm).y & "</CustomDisplay1_PosPixels_Y>"
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay2_DisplayPageID></CustomDisplay2_DisplayPageID>"
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay2_Text></CustomDisplay2_Text>"
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay2_ControlStyleID></CustomDisplay2_ControlStyleID>"
-            ' Unlike the labels and enclosures, the second display position is written as 0 here,
-            ' not left empty.
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay2_PosPixels_X>0</CustomDisplay2_PosPixels_X>"
-            FormODF.RTB.Text &= vbLf & "<CustomDisplay2_PosPixels_Y>0</CustomDisplay2_PosPixels_Y>"
-            FormODF.RTB.Text &= vbLf & "</tremulant>"
-        End If
+        FormODF.RTB.Text &= vbLf & "--"
+        FormODF.RTB.Text &= vbLf & "<tremulant>"
+        FormODF.RTB.Text &= vbLf & "<TremulantCode>" & manual(Man).tremID & "</TremulantCode>"
+        ' The number is the manual index. For example, idxm 1 gives "Tremulant 1".
+        FormODF.RTB.Text += vbLf & "<Name>Tremulant " & idxm & "</Name>"
+        FormODF.RTB.Text &= vbLf & "<DisplayName>TREMULANT</DisplayName>"
+        FormODF.RTB.Text &= vbLf & "<DefaultToEngaged>N</DefaultToEngaged>"
+        FormODF.RTB.Text &= vbLf & "<SwitchIsLatching>Y</SwitchIsLatching>"
+        FormODF.RTB.Text &= vbLf & "<StoreInDivisionalCombinations>Y</StoreInDivisionalCombinations>"
+        FormODF.RTB.Text &= vbLf & "<StoreInGeneralCombinations>Y</StoreInGeneralCombinations>"
+        FormODF.RTB.Text &= vbLf & "<AccessibleForMIDIInputAndOutput>Y</AccessibleForMIDIInputAndOutput>"
+        FormODF.RTB.Text &= vbLf & "<TremulantCodeFromWhichToCopyState></TremulantCodeFromWhichToCopyState>"
+        FormODF.RTB.Text &= vbLf & "<FrequencyHz>" & manual(Man).tremulantFreq & "</FrequencyHz>"
+        FormODF.RTB.Text &= vbLf & "<MaxFrequencyRandomisationPct>15</MaxFrequencyRandomisationPct>"
+        FormODF.RTB.Text &= vbLf & "<MaxDepthRandomisationPct>15</MaxDepthRandomisationPct>"
+        FormODF.RTB.Text &= vbLf & "<PercussiveEngagingSoundEffect_RankID></PercussiveEngagingSoundEffect_RankID>"
+        FormODF.RTB.Text &= vbLf & "<PercussiveEngagingSoundEffect_MIDINoteNumber>0</PercussiveEngagingSoundEffect_MIDINoteNumber>"
+        FormODF.RTB.Text &= vbLf & "<PercussiveDisengagingSoundEffect_RankID></PercussiveDisengagingSoundEffect_RankID>"
+        FormODF.RTB.Text &= vbLf & "<PercussiveDisengagingSoundEffect_MIDINoteNumber>0</PercussiveDisengagingSoundEffect_MIDINoteNumber>"
+        FormODF.RTB.Text &= vbLf & "<SustainingSoundEffect_RankID></SustainingSoundEffect_RankID>"
+        FormODF.RTB.Text &= vbLf & "<SustainingSoundEffect_MIDINoteNumber>0</SustainingSoundEffect_MIDINoteNumber>"
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay1_DisplayPageID>1</CustomDisplay1_DisplayPageID>"
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay1_Text>TREMULANT</CustomDisplay1_Text>"
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay1_ControlStyleID>" & tremulant(idxm).controlStyleID & "</CustomDisplay1_ControlStyleID>"
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay1_PosPixels_X>" & tremulant(idxm).x & "</CustomDisplay1_PosPixels_X>"
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay1_PosPixels_Y>" & tremulant(idxm).y & "</CustomDisplay1_PosPixels_Y>"
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay2_DisplayPageID></CustomDisplay2_DisplayPageID>"
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay2_Text></CustomDisplay2_Text>"
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay2_ControlStyleID></CustomDisplay2_ControlStyleID>"
+        ' Unlike the labels and enclosures, the second display position is written as 0 here,
+        ' not left empty.
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay2_PosPixels_X>0</CustomDisplay2_PosPixels_X>"
+        FormODF.RTB.Text &= vbLf & "<CustomDisplay2_PosPixels_Y>0</CustomDisplay2_PosPixels_Y>"
+        FormODF.RTB.Text &= vbLf & "</tremulant>"
     End Sub
 
     Private Sub Button_Save_ODF_Click(ByVal sender As System.Object,

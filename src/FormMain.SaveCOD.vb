@@ -13,18 +13,18 @@ Partial Public Class FormMain
         ' Only manuals 2, 3 and 4 are handled, each gated by its own menu item; for any other
         ' manual nothing changes.
         If menuAllSwellEnclosed.Checked And activeManual = Swell Then
-            stopRank(m, mstoprank).enclosure = CInt(swBoxID(activeManual))
+            stopRank(m, mstoprank).enclosure = swBoxID(activeManual)
             CheckBoxIsEnclosed.Checked = True
             CheckBoxIsEnclosed.Refresh()
         End If
         If menuAllPositiveEnclosed.Checked And activeManual = Positive _
          Then
-            stopRank(m, mstoprank).enclosure = CInt(swBoxID(activeManual))
+            stopRank(m, mstoprank).enclosure = swBoxID(activeManual)
             CheckBoxIsEnclosed.Checked = True
             CheckBoxIsEnclosed.Refresh()
         End If
         If menuAllChoirEnclosed.Checked And activeManual = choir Then
-            stopRank(m, mstoprank).enclosure = CInt(swBoxID(activeManual))
+            stopRank(m, mstoprank).enclosure = swBoxID(activeManual)
             CheckBoxIsEnclosed.Checked = True
             CheckBoxIsEnclosed.Refresh()
         End If
@@ -36,8 +36,8 @@ Partial Public Class FormMain
         If CheckBoxIsEnclosed.Checked = True Then
             m = CInt(activeManual)
             i = CInt(activeRank)
-            stopRank(m, i).enclosure = CInt(swBoxID(activeManual))
-            LabelEnclosure.Text = CStr(swBoxID(activeManual))
+            stopRank(m, i).enclosure = swBoxID(activeManual)
+            LabelEnclosure.Text = swBoxID(activeManual)
             NumericSwellBox.Enabled = True
             ' Once enabled, the swell box control does not stay at 0 for an enclosed stop; it
             ' starts at 1.
@@ -110,10 +110,10 @@ Partial Public Class FormMain
                     .Text += vbLf & manual(i).name & "_Actived=N"
                 End If
             Next
-            .Text += vbLf & "screenH=" & CStr(screenH)
-            .Text += vbLf & "screenW=" & CStr(screenW)
-            .Text += vbLf & "drawstopStyle=" & CStr(knobSelectedStyle)
-            .Text += vbLf & "bkgroundImg=" & CStr(bkGroundStyle)
+            .Text += vbLf & "screenH=" & screenH
+            .Text += vbLf & "screenW=" & screenW
+            .Text += vbLf & "drawstopStyle=" & knobSelectedStyle
+            .Text += vbLf & "bkgroundImg=" & bkGroundStyle
             .Text += vbLf & "imagePackage=" & customImage.required
             .Text += vbLf & "imageFolder=" & customImage.folder
             .Text += vbLf & "imageFile=" & customImage.file
@@ -123,7 +123,7 @@ Partial Public Class FormMain
             .Text += vbLf & "RequiredPattern=" & patternName
             ' write_ranks_settings loops over this same count, so it equals the number of
             ' [RANK_nn] sections written.
-            .Text += vbLf & "NumberOfRanks=" & CStr(nbrRankInTheSet)
+            .Text += vbLf & "NumberOfRanks=" & nbrRankInTheSet
             .Text += vbLf
         End With
     End Sub
@@ -152,7 +152,7 @@ Partial Public Class FormMain
                     .Text += vbLf & "shortReleaseFolder=" & Rank(j).shortReleaseFolder
                     .Text += vbLf & "shortDuration=" & Rank(j).shortDuration
                 End If
-                .Text += vbLf & "truncationMode=" & CInt(Rank(j).truncationMode)
+                .Text += vbLf & "truncationMode=" & Rank(j).truncationMode
                 .Text += vbLf & "reverbTail=" & Rank(j).reverbTail
                 .Text += vbCrLf
             Next
@@ -164,15 +164,13 @@ Partial Public Class FormMain
     ''' nothing in the file.
     ''' </summary>
     Public Sub write_stopranks_settings()
-        Dim ischecked As Boolean
         Dim k, j As Integer
         With RTBox
             'Manual loop
             For k = 0 To nbr_of_manuals - 1
                 'stop loop
                 For j = 0 To nbr_Of_Ranks - 1
-                    ischecked = stopRank(k, j).boxChecked
-                    If ischecked = True Then
+                    If stopRank(k, j).boxChecked = True Then
                         .Text += vbLf
                         ' The section name is the manual index in one digit followed by the rank
                         ' index in two, e.g. manual 1, rank 7 gives [STOP_107].
@@ -186,28 +184,28 @@ Partial Public Class FormMain
                         .Text += vbLf & "pipesLayout=" & stopRank(k, j).pipesLayout
                         .Text += vbLf & "checked= Y"
                         .Text += vbLf & "displayedName=" & stopRank(k, j).displayedName
-                        .Text += vbLf & "volume36=" & CStr(stopRank(k, j).volume36)
-                        .Text += vbLf & "volume96=" & CStr(stopRank(k, j).volume96)
-                        .Text += vbLf & "pitch36=" & CStr(stopRank(k, j).pitch36)
-                        .Text += vbLf & "pitch96=" & CStr(stopRank(k, j).pitch96)
-                        .Text += vbLf & "transpo=" & CStr(stopRank(k, j).transpo)
+                        .Text += vbLf & "volume36=" & stopRank(k, j).volume36
+                        .Text += vbLf & "volume96=" & stopRank(k, j).volume96
+                        .Text += vbLf & "pitch36=" & stopRank(k, j).pitch36
+                        .Text += vbLf & "pitch96=" & stopRank(k, j).pitch96
+                        .Text += vbLf & "transpo=" & stopRank(k, j).transpo
                         ' not saved if enclosed=0 (not enclosed)
                         If stopRank(k, j).enclosure <> 0 Then
-                            .Text += vbLf & "enclosure=" & CStr(stopRank(k, j).enclosure)
-                            .Text += vbLf & "swellBoxModel=" & CStr(stopRank(k, j).swellBoxModel)
+                            .Text += vbLf & "enclosure=" & stopRank(k, j).enclosure
+                            .Text += vbLf & "swellBoxModel=" & stopRank(k, j).swellBoxModel
                         End If
                         ' not saved if no tremulant assigned
                         If stopRank(k, j).tremulantID > 0 Then
-                            .Text += vbLf & "tremulant=" & CInt(stopRank(k, j).tremulantID)
+                            .Text += vbLf & "tremulant=" & stopRank(k, j).tremulantID
                             ' The amplitude comes from stopTremulantAmp, indexed by manual and
                             ' rank like stopRank.
-                            .Text += vbLf & "tremulantAmp=" & CStr(stopTremulantAmp(k, j))
-                            .Text += vbLf & "tremulantModel=" & CInt(stopRank(k, j).tremulantModel)
+                            .Text += vbLf & "tremulantAmp=" & stopTremulantAmp(k, j)
+                            .Text += vbLf & "tremulantModel=" & stopRank(k, j).tremulantModel
                         End If
                         ' A reverbTail equal to manualBasicCode is not written, so a stop with
                         ' reverbTail 2000 gets no reverbTail line.
                         If stopRank(k, j).reverbTail <> manualBasicCode Then
-                            .Text += vbLf & "reverbTail=" & CStr(stopRank(k, j).reverbTail)
+                            .Text += vbLf & "reverbTail=" & stopRank(k, j).reverbTail
                         End If
                         .Text += vbLf
                     End If
@@ -353,9 +351,9 @@ Partial Public Class FormMain
             .Text += vbLf & "[STOPKNOBS]"
             For j = 0 To nbr_Of_Ranks - 1
                 If (stopKnob(j).x > 0) And (stopKnob(j).y > 0) Then
-                    .Text += vbLf & "SK_X" & j.ToString & "=" & CStr(stopKnob(j).x)
-                    .Text += vbLf & "SK_Y" & j.ToString & "=" & CStr(stopKnob(j).y)
-                    .Text += vbLf & "SK_style" & j.ToString & "=" & CStr(stopKnob(j).controlStyleID)
+                    .Text += vbLf & "SK_X" & j & "=" & stopKnob(j).x
+                    .Text += vbLf & "SK_Y" & j & "=" & stopKnob(j).y
+                    .Text += vbLf & "SK_style" & j & "=" & stopKnob(j).controlStyleID
                 End If
             Next
         End With
@@ -364,9 +362,9 @@ Partial Public Class FormMain
             .Text += vbLf & "[COUPLERKNOBS]"
             For j = 0 To nbr_of_couplers - 1
                 If (coupler(j).x > 0) And (coupler(j).y > 0) Then
-                    .Text += vbLf & "CK_X" & j.ToString & "=" & CStr(coupler(j).x)
-                    .Text += vbLf & "CK_Y" & j.ToString & "=" & CStr(coupler(j).y)
-                    .Text += vbLf & "CK_style" & j.ToString & "=" & CStr(coupler(j).controlStyleID)
+                    .Text += vbLf & "CK_X" & j & "=" & coupler(j).x
+                    .Text += vbLf & "CK_Y" & j & "=" & coupler(j).y
+                    .Text += vbLf & "CK_style" & j & "=" & coupler(j).controlStyleID
                 End If
             Next
         End With
@@ -376,9 +374,9 @@ Partial Public Class FormMain
             ' Tremulant knobs are indexed per manual, not per rank.
             For j = 0 To nbr_of_manuals - 1
                 If (tremulant(j).x > 0) And (tremulant(j).y > 0) Then
-                    .Text += vbLf & "TK_X" & j.ToString & "=" & CStr(tremulant(j).x)
-                    .Text += vbLf & "TK_Y" & j.ToString & "=" & CStr(tremulant(j).y)
-                    .Text += vbLf & "TK_style" & j.ToString & "=" & CStr(tremulant(j).controlStyleID)
+                    .Text += vbLf & "TK_X" & j & "=" & tremulant(j).x
+                    .Text += vbLf & "TK_Y" & j & "=" & tremulant(j).y
+                    .Text += vbLf & "TK_style" & j & "=" & tremulant(j).controlStyleID
                 End If
             Next
         End With
@@ -388,8 +386,8 @@ Partial Public Class FormMain
             ' Manual and label positions are written only for activated manuals.
             For j = 0 To nbr_of_manuals - 1
                 If manual(j).is_Actived Then
-                    .Text += vbLf & "Man_X" & j.ToString & "=" & CStr(manual(j).x)
-                    .Text += vbLf & "Man_Y" & j.ToString & "=" & CStr(manual(j).y)
+                    .Text += vbLf & "Man_X" & j & "=" & manual(j).x
+                    .Text += vbLf & "Man_Y" & j & "=" & manual(j).y
                 End If
             Next
         End With
@@ -398,8 +396,8 @@ Partial Public Class FormMain
             .Text += vbCrLf & "[LABELSPOS]"
             For j = 0 To nbr_of_manuals - 1
                 If manual(j).is_Actived Then
-                    .Text += vbLf & "Lab_X" & j.ToString & "=" & CStr(manual(j).labelPosX)
-                    .Text += vbLf & "Lab_Y" & j.ToString & "=" & CStr(manual(j).labelPosY)
+                    .Text += vbLf & "Lab_X" & j & "=" & manual(j).labelPosX
+                    .Text += vbLf & "Lab_Y" & j & "=" & manual(j).labelPosY
                 End If
             Next
         End With
@@ -410,8 +408,8 @@ Partial Public Class FormMain
             For j = 0 To nbr_of_manuals - 1
                 ' A swell box position is written only for manuals that need a swell box.
                 If manual(j).need_SwellBox Then
-                    .Text += vbLf & "Swe_X" & j.ToString & "=" & CStr(manual(j).swellBoxX)
-                    .Text += vbLf & "Swe_Y" & j.ToString & "=" & CStr(manual(j).swellBoxY)
+                    .Text += vbLf & "Swe_X" & j & "=" & manual(j).swellBoxX
+                    .Text += vbLf & "Swe_Y" & j & "=" & manual(j).swellBoxY
                 End If
             Next
         End With

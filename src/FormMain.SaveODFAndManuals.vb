@@ -315,7 +315,7 @@ Partial Public Class FormMain
 
     Private Sub TrackBarTuningError_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarTuningError.Scroll
         ' The trackbar step is a fifth of a unit, so a position of 7 gives 1.4.
-        maxTuningError = Val(TrackBarTuningError.Value) / 5
+        maxTuningError = TrackBarTuningError.Value / 5
         LabelTuningError.Text = maxTuningError.ToString
     End Sub
 
@@ -451,7 +451,7 @@ Partial Public Class FormMain
         menuAllSwellEnclosed.Checked = Not menuAllSwellEnclosed.Checked
         If menuAllSwellEnclosed.Checked Then
             For i As Integer = 0 To structures.nbr_Of_Ranks - 1
-                structures.stopRank(Swell, i).enclosure = CInt(swBoxID(Swell))
+                structures.stopRank(Swell, i).enclosure = swBoxID(Swell)
                 ' A rank with swell box model 0 is given model 1, so every enclosed rank has a
                 ' model.
                 If structures.stopRank(Swell, i).swellBoxModel = 0 Then structures.stopRank(Swell, i).swellBoxModel = 1
@@ -465,7 +465,7 @@ Partial Public Class FormMain
         menuAllPositiveEnclosed.Checked = Not menuAllPositiveEnclosed.Checked
         If menuAllPositiveEnclosed.Checked Then
             For i As Integer = 0 To structures.nbr_Of_Ranks - 1
-                structures.stopRank(Positive, i).enclosure = CInt(swBoxID(Positive))
+                structures.stopRank(Positive, i).enclosure = swBoxID(Positive)
                 If structures.stopRank(Positive, i).swellBoxModel = 0 Then structures.stopRank(Positive, i).swellBoxModel = 1
             Next
             If NumericSwellBox.Value = 0 Then NumericSwellBox.Value = 1
@@ -476,7 +476,7 @@ Partial Public Class FormMain
         menuAllChoirEnclosed.Checked = Not menuAllChoirEnclosed.Checked
         If menuAllChoirEnclosed.Checked Then
             For i As Integer = 0 To structures.nbr_Of_Ranks - 1
-                structures.stopRank(choir, i).enclosure = CInt(swBoxID(choir))
+                structures.stopRank(choir, i).enclosure = swBoxID(choir)
                 If structures.stopRank(choir, i).swellBoxModel = 0 Then structures.stopRank(choir, i).swellBoxModel = 1
             Next
             If NumericSwellBox.Value = 0 Then NumericSwellBox.Value = 1

@@ -47,7 +47,7 @@ Partial Public Class FormMain
 
 
         CheckBoxIsPercussive.Checked = Rank(activeRank).isPercussive
-        NumericPipesLayout.Value = stopRank(CInt(activeManual), CInt(activeRank)).pipesLayout
+        NumericPipesLayout.Value = stopRank(m, r).pipesLayout
         TextBoxPitch36.Text = stopRank(m, r).pitch36
         TextBoxPitch96.Text = stopRank(m, r).pitch96
         TextBoxSampleSet.Text = Rank(activeRank).sampleSet
@@ -63,9 +63,8 @@ Partial Public Class FormMain
         If Rank(activeRank).withSeparateShortRelease = "Y" Then CheckBoxShortRelease.Checked = True Else CheckBoxShortRelease.Checked = False
 
         ' transposition value .
-        Dim i As Integer = stopRank(CInt(activeManual), CInt(activeRank)).transpo
         ' Values are in cents: 1200 is one octave, so 400, 700 and 1000 are 4, 7 and 10 semitones.
-        Select Case i
+        Select Case stopRank(m, r).transpo
             Case 0
                 RadioButtonTranspo0.Checked = True
             Case 400
@@ -89,7 +88,7 @@ Partial Public Class FormMain
 
             ' L'enclosure de cette PALANGA existe déjà, donc on met en place son paramètre cabmod 
             ' (before the box is checked, whose handler raises a model 0 to 1)
-            NumericSwellBox.Value = stopRank(CInt(activeManual), CInt(activeRank)).swellBoxModel
+            NumericSwellBox.Value = stopRank(m, r).swellBoxModel
             CheckBoxIsEnclosed.Checked = True
             LabelEnclosure.Text = stopRank(m, r).enclosure
 
