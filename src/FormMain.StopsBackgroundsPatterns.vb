@@ -20,10 +20,10 @@ Partial Public Class FormMain
 
         ' PanelParamStop Sub
 
-        Dim m As Integer = CInt(activeManual) ' #ghm1
+        Dim m As Integer = CInt(activeManual)
         ' m and r are Integer copies of activeManual and activeRank for indexing stopRank. Rank()
         ' and manual() are indexed with the raw values.
-        Dim r As Integer = CInt(activeRank)   ' #ghm1
+        Dim r As Integer = CInt(activeRank)
 
         LabelEditedStop.Text = Rank(activeRank).rankName
         LabelEditedStop.BackColor = manual(activeManual).Color
@@ -191,9 +191,7 @@ Partial Public Class FormMain
         ' Everything from here on reads activeRank, which both branches above have just set to the
         ' clicked stop.
         TextBoxNbTotalStops.Text = totalStopsCount
-        ' ghm2
         enclose_active_stops() ' pour pouvoir colorier instantanément les palangas enclosée.
-        ' ghm2
         NumericTruncation.Value = stopRank(CInt(activeManual), CInt(activeRank)).truncationMode
 
         TrackBarReverb.Value = stopRank(CInt(activeManual), CInt(activeRank)).reverbTail
@@ -446,7 +444,7 @@ Partial Public Class FormMain
 
             fileNameReturned = OpenFileDialog1.FileName
             PatternName = OpenFileDialog1.SafeFileName
-            iniFile = fileNameReturned ' #ghm6 iniFile prend, non plus la valeur d'un fichier PAT interne à l'Appli... mais l'externe chargé par l'utilisateur...
+            iniFile = fileNameReturned ' iniFile prend, non plus la valeur d'un fichier PAT interne à l'Appli... mais l'externe chargé par l'utilisateur...
 
             TextBoxPatternName.Text = PatternName
 

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' Console layout (issue 4), the Parameters menu (job 8), Fast control and Debug (job 15).
+''' Console layout, the Parameters menu, Fast control and Debug.
 ''' Dispose gives back the settings a pattern doesn't reset.
 ''' </summary>
 Public Class LayoutTests
