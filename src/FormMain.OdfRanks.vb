@@ -7,16 +7,15 @@ Partial Public Class FormMain
 
     Private Sub write_rank(count, [Name], Number, idxman, idxstop)
 
-        ' With a count of 3 and a displayed name of "Open 8", this is "3 Open 8", and the Name
-        ' becomes the upper-cased manual name, then "- 3 Open 8".
-        Dim tempString = count & " " & Security.SecurityElement.Escape(structures.stopRank(idxman, idxstop).displayedName)
         ' Rank is looked up by the stop index alone, while stopRank also uses the manual index, so
         ' the same idxstop on two manuals reaches the same Rank entry.
         Dim iRank As Integer = idxstop ' Which rank are we working with?
 
         ' Write in rank
         FormODF.RTB.Text += vbLf & "<rank>"
-        FormODF.RTB.Text += vbLf & "<Name>" & structures.manual(idxman).name.ToUpper & "- " & tempString & "</Name>"
+        ' With a count of 3 and a displayed name of "Open 8", the Name is the upper-cased manual
+        ' name, then "- 3 Open 8".
+        FormODF.RTB.Text += vbLf & "<Name>" & structures.manual(idxman).name.ToUpper & "- " & count & " " & Security.SecurityElement.Escape(structures.stopRank(idxman, idxstop).displayedName) & "</Name>"
         FormODF.RTB.Text += vbLf & "<RankID>" & rankID & "</RankID>"
         ' 62 pipes starting at MIDI note 36 cover notes 36 to 97 (36 + 62 - 1). The level and
         ' tuning pairs below are keyed at notes 36 and 96.

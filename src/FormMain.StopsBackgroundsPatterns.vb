@@ -537,11 +537,11 @@ Partial Public Class FormMain
             requiredCount = 0
             ' Reads sections "required01" to "required10"; index i maps to the section number i +
             ' 1.
-            For i = 0 To 9 Step 1
+            For i = 0 To 9
                 Try
 
 
-                    section = "required" & Format((i + 1), "00")
+                    section = "required" & Format(i + 1, "00")
                     key = "PackageID"
                     value = 0
                     PackageID(i) = Read_inifile.read_ini(iniFile, section, key, value)
